@@ -1,0 +1,3 @@
+Public Class DMI_Listener
+
+End Class
