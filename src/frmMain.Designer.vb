@@ -1,0 +1,133 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewRoad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownload As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUpload As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReports As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tcRating As System.Windows.Forms.TabControl
+    Friend WithEvents sbMain As System.Windows.Forms.StatusBar
+    Friend WithEvents sbpStatus As System.Windows.Forms.StatusBarPanel
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.mnuMain = New System.Windows.Forms.MenuStrip()
+        Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuNewRoad = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDownload = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUpload = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDelete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuReports = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tcRating = New System.Windows.Forms.TabControl()
+        Me.sbMain = New System.Windows.Forms.StatusBar()
+        Me.sbpStatus = New System.Windows.Forms.StatusBarPanel()
+        Me.mnuMain.SuspendLayout()
+        CType(Me.sbpStatus, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'mnuMain
+        '
+        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuReports})
+        Me.mnuMain.Location = New System.Drawing.Point(0, 0)
+        Me.mnuMain.Name = "mnuMain"
+        Me.mnuMain.Size = New System.Drawing.Size(1016, 24)
+        Me.mnuMain.TabIndex = 0
+        '
+        'mnuFile
+        '
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNewRoad, Me.mnuDownload, Me.mnuUpload, Me.mnuDelete, Me.mnuExit})
+        Me.mnuFile.Name = "mnuFile"
+        Me.mnuFile.Text = "&File"
+        '
+        'mnuNewRoad
+        '
+        Me.mnuNewRoad.Name = "mnuNewRoad"
+        Me.mnuNewRoad.Text = "&New Road..."
+        '
+        'mnuDownload
+        '
+        Me.mnuDownload.Name = "mnuDownload"
+        Me.mnuDownload.Text = "&Download Road Log..."
+        '
+        'mnuUpload
+        '
+        Me.mnuUpload.Name = "mnuUpload"
+        Me.mnuUpload.Text = "&Upload Ratings..."
+        '
+        'mnuDelete
+        '
+        Me.mnuDelete.Name = "mnuDelete"
+        Me.mnuDelete.Text = "De&lete Ratings..."
+        '
+        'mnuExit
+        '
+        Me.mnuExit.Name = "mnuExit"
+        Me.mnuExit.Text = "E&xit"
+        '
+        'mnuReports
+        '
+        Me.mnuReports.Name = "mnuReports"
+        Me.mnuReports.Text = "&Reports"
+        '
+        'tcRating
+        '
+        Me.tcRating.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tcRating.Location = New System.Drawing.Point(0, 24)
+        Me.tcRating.Name = "tcRating"
+        Me.tcRating.SelectedIndex = 0
+        Me.tcRating.Size = New System.Drawing.Size(1016, 682)
+        Me.tcRating.TabIndex = 1
+        '
+        'sbMain
+        '
+        Me.sbMain.Location = New System.Drawing.Point(0, 706)
+        Me.sbMain.Name = "sbMain"
+        Me.sbMain.Panels.AddRange(New System.Windows.Forms.StatusBarPanel() {Me.sbpStatus})
+        Me.sbMain.ShowPanels = True
+        Me.sbMain.Size = New System.Drawing.Size(1016, 22)
+        Me.sbMain.TabIndex = 2
+        '
+        'sbpStatus
+        '
+        Me.sbpStatus.AutoSize = System.Windows.Forms.StatusBarPanelAutoSize.Spring
+        Me.sbpStatus.Name = "sbpStatus"
+        Me.sbpStatus.Text = "Ready"
+        '
+        'frmMain
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.ClientSize = New System.Drawing.Size(1016, 728)
+        Me.Controls.Add(Me.tcRating)
+        Me.Controls.Add(Me.sbMain)
+        Me.Controls.Add(Me.mnuMain)
+        Me.MainMenuStrip = Me.mnuMain
+        Me.Name = "frmMain"
+        Me.Text = "VisRate.NET"
+        Me.mnuMain.ResumeLayout(False)
+        Me.mnuMain.PerformLayout()
+        CType(Me.sbpStatus, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class
