@@ -1,11 +1,12 @@
 ' Stand-in for System.Speech.Synthesis, which Mono lacks: the members the program calls.
-' SpeakAsync hands the text to espeak-ng when it is installed, and does nothing otherwise.
+' SpeakAsync writes the phrase to standard error and hands it to espeak-ng when that is installed.
 Namespace Global.System.Speech.Synthesis
 
     Public Class SpeechSynthesizer
         Implements IDisposable
 
         Public Sub SpeakAsync(ByVal textToSpeak As String)
+            Console.Error.WriteLine("Speaking: " & textToSpeak)
             Try
                 Dim info As New System.Diagnostics.ProcessStartInfo("espeak-ng", """" & textToSpeak.Replace("""", "") & """")
                 info.UseShellExecute = False
