@@ -18,6 +18,14 @@ Partial Class frmMain
     Friend WithEvents mnuDelete As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuReports As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlexSummary As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRigidSummary As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlexQuantities As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRigidQuantities As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlexCondPercent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlexCondQuantities As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRigidCondPercent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRigidCondQuantities As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tcRating As System.Windows.Forms.TabControl
     Friend WithEvents sbMain As System.Windows.Forms.StatusBar
     Friend WithEvents sbpStatus As System.Windows.Forms.StatusBarPanel
@@ -37,6 +45,14 @@ Partial Class frmMain
         Me.mnuDelete = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuReports = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFlexSummary = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuRigidSummary = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFlexQuantities = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuRigidQuantities = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFlexCondPercent = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFlexCondQuantities = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuRigidCondPercent = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuRigidCondQuantities = New System.Windows.Forms.ToolStripMenuItem()
         Me.tcRating = New System.Windows.Forms.TabControl()
         Me.sbMain = New System.Windows.Forms.StatusBar()
         Me.sbpStatus = New System.Windows.Forms.StatusBarPanel()
@@ -85,8 +101,49 @@ Partial Class frmMain
         '
         'mnuReports
         '
+        Me.mnuReports.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFlexSummary, Me.mnuRigidSummary, Me.mnuFlexQuantities, Me.mnuRigidQuantities, Me.mnuFlexCondPercent, Me.mnuFlexCondQuantities, Me.mnuRigidCondPercent, Me.mnuRigidCondQuantities})
         Me.mnuReports.Name = "mnuReports"
         Me.mnuReports.Text = "&Reports"
+        '
+        'mnuFlexSummary
+        '
+        Me.mnuFlexSummary.Name = "mnuFlexSummary"
+        Me.mnuFlexSummary.Text = "&Flexible Summary (Percent)"
+        '
+        'mnuRigidSummary
+        '
+        Me.mnuRigidSummary.Name = "mnuRigidSummary"
+        Me.mnuRigidSummary.Text = "&Rigid Summary (Percent)"
+        '
+        'mnuFlexQuantities
+        '
+        Me.mnuFlexQuantities.Name = "mnuFlexQuantities"
+        Me.mnuFlexQuantities.Text = "Flexible Summary (&Quantities)"
+        '
+        'mnuRigidQuantities
+        '
+        Me.mnuRigidQuantities.Name = "mnuRigidQuantities"
+        Me.mnuRigidQuantities.Text = "Rigid Summary (Q&uantities)"
+        '
+        'mnuFlexCondPercent
+        '
+        Me.mnuFlexCondPercent.Name = "mnuFlexCondPercent"
+        Me.mnuFlexCondPercent.Text = "Flexible &Condition (Percent)"
+        '
+        'mnuFlexCondQuantities
+        '
+        Me.mnuFlexCondQuantities.Name = "mnuFlexCondQuantities"
+        Me.mnuFlexCondQuantities.Text = "Flexible Condition (Qu&antities)"
+        '
+        'mnuRigidCondPercent
+        '
+        Me.mnuRigidCondPercent.Name = "mnuRigidCondPercent"
+        Me.mnuRigidCondPercent.Text = "Rigid Con&dition (Percent)"
+        '
+        'mnuRigidCondQuantities
+        '
+        Me.mnuRigidCondQuantities.Name = "mnuRigidCondQuantities"
+        Me.mnuRigidCondQuantities.Text = "Rigid Condition (Quan&tities)"
         '
         'tcRating
         '
