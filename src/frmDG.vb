@@ -78,7 +78,7 @@ Public Class frmDG
 
             AddHandler Viewer1.LoadCompleted, AddressOf Me.ToggleExport
 
-            ds.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\VisRate\VisRate_IxnoTro.mdb;Persist Security Info=False"
+            ds.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\VisRate\VisRate_GISMo.mdb;Persist Security Info=False"
             rpt.DataSource = ds
             Viewer1.Document = rpt.Document
             rpt.Run(True)

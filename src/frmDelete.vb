@@ -121,7 +121,7 @@ Public Class frmDelete
                         ' This has no WHERE clause, so it updates every row of properties. It uses
                         ' its own connection to the mdb under ApplicationData.
                         Dim updateProps As New System.Data.OleDb.OleDbCommand("update properties set UploadStarted=True,UploadKey=@key", New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _
-                                                                                                                                                            Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\VisRate\VisRate_IxnoTro.mdb"))
+                                                                                                                                                            Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\VisRate\VisRate_GISMo.mdb"))
                         ' DBNull.Value writes a SQL NULL to UploadKey.
                         updateProps.Parameters.AddWithValue("@key", DBNull.Value)
                         Try
