@@ -66,6 +66,7 @@ Namespace Global.GrapeCity.ActiveReports.Viewer.Win
             _pageText.BackColor = Color.White
             _pageText.Font = New Font(FontFamily.GenericMonospace, 9)
             _pageText.Dock = DockStyle.Fill
+            _pageText.TabStop = False
             Toolbar.ToolStrip.Items.Add(_pageCount)
             Controls.Add(_pageText)
             Controls.Add(Toolbar.ToolStrip)
@@ -86,6 +87,7 @@ Namespace Global.GrapeCity.ActiveReports.Viewer.Win
         Private Sub ShowDocument(ByVal sender As Object, ByVal e As EventArgs)
             Dim pages As Integer = If(_document Is Nothing, 0, _document.Pages.Count)
             _pageText.Text = If(pages = 0, "", _document.ToText().Replace(vbLf, vbCrLf))
+            _pageText.Select(0, 0)
             _pageCount.Text = If(pages = 1, "1 page", pages & " pages")
             If pages > 0 Then RaiseEvent LoadCompleted(Me, EventArgs.Empty)
         End Sub
