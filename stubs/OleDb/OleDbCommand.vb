@@ -144,6 +144,8 @@ Namespace Global.System.Data.OleDb
                 Dim p As New SqliteParameter("@p" & i)
                 If _parameters(i).DbType <> DbType.Object Then p.DbType = _parameters(i).DbType
                 p.Value = If(_parameters(i).Value, DBNull.Value)
+                ' Jet takes "True"/"False" text for a Yes/No value; SQLite's binding takes numbers.
+                If p.DbType = DbType.Boolean AndAlso TypeOf p.Value Is String Then p.Value = CBool(p.Value)
                 cmd.Parameters.Add(p)
             Next
             Return cmd

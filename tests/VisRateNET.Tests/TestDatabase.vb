@@ -22,15 +22,22 @@ Public Module TestDatabase
     ''' Runs SQL on the database; each "?" takes the next value.
     ''' </summary>
     Public Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
+        Scalar(sql, values)
+    End Sub
+
+    ''' <summary>
+    ''' Runs SQL and returns the first column of its first row.
+    ''' </summary>
+    Public Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using conn As New SqliteConnection("Data Source=" & Path)
             conn.Open()
             Using cmd As New SqliteCommand(sql, conn)
                 For Each value As Object In values
                     cmd.Parameters.Add(New SqliteParameter With {.Value = value})
                 Next
-                cmd.ExecuteNonQuery()
+                Return cmd.ExecuteScalar()
             End Using
         End Using
-    End Sub
+    End Function
 
 End Module
