@@ -21,6 +21,12 @@ Partial Class frmMain
     Friend WithEvents tcRating As System.Windows.Forms.TabControl
     Friend WithEvents sbMain As System.Windows.Forms.StatusBar
     Friend WithEvents sbpStatus As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents pnlRoads As System.Windows.Forms.Panel
+    Friend WithEvents tvRoads As System.Windows.Forms.TreeView
+    Friend WithEvents pnlRoadOrder As System.Windows.Forms.Panel
+    Friend WithEvents rbByNumber As System.Windows.Forms.RadioButton
+    Friend WithEvents rbByName As System.Windows.Forms.RadioButton
+    Friend WithEvents splRoads As System.Windows.Forms.Splitter
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
@@ -40,7 +46,15 @@ Partial Class frmMain
         Me.tcRating = New System.Windows.Forms.TabControl()
         Me.sbMain = New System.Windows.Forms.StatusBar()
         Me.sbpStatus = New System.Windows.Forms.StatusBarPanel()
+        Me.pnlRoads = New System.Windows.Forms.Panel()
+        Me.tvRoads = New System.Windows.Forms.TreeView()
+        Me.pnlRoadOrder = New System.Windows.Forms.Panel()
+        Me.rbByNumber = New System.Windows.Forms.RadioButton()
+        Me.rbByName = New System.Windows.Forms.RadioButton()
+        Me.splRoads = New System.Windows.Forms.Splitter()
         Me.mnuMain.SuspendLayout()
+        Me.pnlRoads.SuspendLayout()
+        Me.pnlRoadOrder.SuspendLayout()
         CType(Me.sbpStatus, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -91,11 +105,66 @@ Partial Class frmMain
         'tcRating
         '
         Me.tcRating.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tcRating.Location = New System.Drawing.Point(0, 24)
+        Me.tcRating.Location = New System.Drawing.Point(263, 24)
         Me.tcRating.Name = "tcRating"
         Me.tcRating.SelectedIndex = 0
-        Me.tcRating.Size = New System.Drawing.Size(1016, 682)
+        Me.tcRating.Size = New System.Drawing.Size(753, 682)
         Me.tcRating.TabIndex = 1
+        '
+        'pnlRoads
+        '
+        Me.pnlRoads.Controls.Add(Me.tvRoads)
+        Me.pnlRoads.Controls.Add(Me.pnlRoadOrder)
+        Me.pnlRoads.Dock = System.Windows.Forms.DockStyle.Left
+        Me.pnlRoads.Location = New System.Drawing.Point(0, 24)
+        Me.pnlRoads.Name = "pnlRoads"
+        Me.pnlRoads.Size = New System.Drawing.Size(260, 682)
+        Me.pnlRoads.TabIndex = 3
+        '
+        'tvRoads
+        '
+        Me.tvRoads.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tvRoads.HideSelection = False
+        Me.tvRoads.Location = New System.Drawing.Point(0, 26)
+        Me.tvRoads.Name = "tvRoads"
+        Me.tvRoads.Size = New System.Drawing.Size(260, 656)
+        Me.tvRoads.TabIndex = 1
+        '
+        'pnlRoadOrder
+        '
+        Me.pnlRoadOrder.Controls.Add(Me.rbByNumber)
+        Me.pnlRoadOrder.Controls.Add(Me.rbByName)
+        Me.pnlRoadOrder.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlRoadOrder.Location = New System.Drawing.Point(0, 0)
+        Me.pnlRoadOrder.Name = "pnlRoadOrder"
+        Me.pnlRoadOrder.Size = New System.Drawing.Size(260, 26)
+        Me.pnlRoadOrder.TabIndex = 0
+        '
+        'rbByNumber
+        '
+        Me.rbByNumber.Checked = True
+        Me.rbByNumber.Location = New System.Drawing.Point(6, 4)
+        Me.rbByNumber.Name = "rbByNumber"
+        Me.rbByNumber.Size = New System.Drawing.Size(100, 18)
+        Me.rbByNumber.TabIndex = 0
+        Me.rbByNumber.TabStop = True
+        Me.rbByNumber.Text = "By &Number"
+        '
+        'rbByName
+        '
+        Me.rbByName.Location = New System.Drawing.Point(112, 4)
+        Me.rbByName.Name = "rbByName"
+        Me.rbByName.Size = New System.Drawing.Size(100, 18)
+        Me.rbByName.TabIndex = 1
+        Me.rbByName.Text = "By N&ame"
+        '
+        'splRoads
+        '
+        Me.splRoads.Location = New System.Drawing.Point(260, 24)
+        Me.splRoads.Name = "splRoads"
+        Me.splRoads.Size = New System.Drawing.Size(3, 682)
+        Me.splRoads.TabIndex = 4
+        Me.splRoads.TabStop = False
         '
         'sbMain
         '
@@ -117,6 +186,8 @@ Partial Class frmMain
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(1016, 728)
         Me.Controls.Add(Me.tcRating)
+        Me.Controls.Add(Me.splRoads)
+        Me.Controls.Add(Me.pnlRoads)
         Me.Controls.Add(Me.sbMain)
         Me.Controls.Add(Me.mnuMain)
         Me.MainMenuStrip = Me.mnuMain
@@ -124,6 +195,8 @@ Partial Class frmMain
         Me.Text = "VisRate.NET"
         Me.mnuMain.ResumeLayout(False)
         Me.mnuMain.PerformLayout()
+        Me.pnlRoads.ResumeLayout(False)
+        Me.pnlRoadOrder.ResumeLayout(False)
         CType(Me.sbpStatus, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
