@@ -318,12 +318,14 @@ Public Class clsApplicationProperties
             da.Fill(dt)
 
             'we only want one row
+            dr = dt.NewRow
             If dt.Rows.Count > 0 Then
+                ' Columns not set below, such as UploadKey and UploadStarted, keep their values.
+                dr.ItemArray = dt.Rows(0).ItemArray
                 ' Only row 0 is marked deleted. Update handles it before the added row, so the
                 ' old PropID 1 row is removed before the new PropID 1 row is inserted.
                 dt.Rows(0).Delete()
             End If
-            dr = dt.NewRow
             dr("PropID") = 1 'ApplicationProperties Table has one record.  Use ID 1 to index row
             dr("Rater") = RatersInitials
             dr("DistressLength") = DistressLength

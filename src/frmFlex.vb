@@ -200,6 +200,8 @@ Public Class frmFlex
         For Each ctl As DistressBoundButton In distressBoundButtons
             AddHandler ctl.ResetAll, AddressOf ResetAll
             AddHandler ctl.MouseHover, AddressOf DistressBoundButton_MouseHover
+            ' A click adds to the segment's data, so closing must ask before it is lost.
+            AddHandler ctl.Click, Sub() blnsaved = False
         Next
 
     End Sub
@@ -521,16 +523,17 @@ Public Class frmFlex
     ''' </summary>
     Friend Overrides Sub ProcessHotKeyCommand(ByVal distress As String, ByVal sev As DistressBase.Severity)
         Select Case distress
+            ' A transverse key adds the number of cracks a transverse button adds.
             Case "Transverse"
                 Select Case sev
                     Case Is = DistressBase.Severity.Low
-                        flexDistresses.Transverse.Increment(CInt(Math.Round(RoadInfo.SegLengthInFeet)), nudInc.Value, DistressBase.Severity.Low)
+                        flexDistresses.Transverse.Increment(CInt(Math.Round(RoadInfo.SegLengthInFeet)), _transInc, DistressBase.Severity.Low)
                         btnT1.SynchButtonText()
                     Case Is = DistressBase.Severity.Medium
-                        flexDistresses.Transverse.Increment(CInt(Math.Round(RoadInfo.SegLengthInFeet)), nudInc.Value, DistressBase.Severity.Medium)
+                        flexDistresses.Transverse.Increment(CInt(Math.Round(RoadInfo.SegLengthInFeet)), _transInc, DistressBase.Severity.Medium)
                         btnT2.SynchButtonText()
                     Case Is = DistressBase.Severity.Hi
-                        flexDistresses.Transverse.Increment(CInt(Math.Round(RoadInfo.SegLengthInFeet)), nudInc.Value, DistressBase.Severity.Hi)
+                        flexDistresses.Transverse.Increment(CInt(Math.Round(RoadInfo.SegLengthInFeet)), _transInc, DistressBase.Severity.Hi)
                         btnT3.SynchButtonText()
                 End Select
             Case Is = "Longitudinal"

@@ -80,6 +80,10 @@ Public Class frmNewRd
                 Me.DialogResult = DialogResult.OK
             End If
         End If
+        ' The load above reads rater, segment length, lane, DMI and serial port from the
+        ' properties, so a road that is started stores them; the other properties go back as loaded.
+        If Me.DialogResult = DialogResult.OK Then props.SaveProperties(txtRater.Text, cboLen.Text, cboLane.SelectedIndex, props.DistressLength, props.NumberOfCracks, props.AutoFillFlag, props.CoreDistressOnlyFlag, props.AdminUnitLicenseID, chkDMI.Checked, cboSerial.Text, props.UseVoice, _
+                                       props.T1key, props.T2key, props.T3key, props.L1key, props.L2key, props.L3key, props.A1key, props.A2key, props.A3key, props.P1key, props.P2key, props.P3key)
     End Sub
     Private Function Descending() As Boolean
         Dim hasData As Boolean = False

@@ -828,6 +828,28 @@ Public Class frmRate
         End If
     End Sub
 
+    ''' <summary>
+    ''' KeyPreview brings every key here first. While hot keys are On, a key (keypad digits taken as
+    ''' top-row digits) that equals one of the properties' hot keys adds to that distress.
+    ''' </summary>
+    Private Sub frmRate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If _hotKeyStatus <> HotKeyStates.On Then Exit Sub
+        Select Case ConvertNumPadKey(e.KeyCode)
+            Case props.T1key : ProcessHotKeyCommand("Transverse", DistressBase.Severity.Low)
+            Case props.T2key : ProcessHotKeyCommand("Transverse", DistressBase.Severity.Medium)
+            Case props.T3key : ProcessHotKeyCommand("Transverse", DistressBase.Severity.Hi)
+            Case props.L1key : ProcessHotKeyCommand("Longitudinal", DistressBase.Severity.Low)
+            Case props.L2key : ProcessHotKeyCommand("Longitudinal", DistressBase.Severity.Medium)
+            Case props.L3key : ProcessHotKeyCommand("Longitudinal", DistressBase.Severity.Hi)
+            Case props.A1key : ProcessHotKeyCommand("Alligator", DistressBase.Severity.Low)
+            Case props.A2key : ProcessHotKeyCommand("Alligator", DistressBase.Severity.Medium)
+            Case props.A3key : ProcessHotKeyCommand("Alligator", DistressBase.Severity.Hi)
+            Case props.P1key : ProcessHotKeyCommand("Patching", DistressBase.Severity.Low)
+            Case props.P2key : ProcessHotKeyCommand("Patching", DistressBase.Severity.Medium)
+            Case props.P3key : ProcessHotKeyCommand("Patching", DistressBase.Severity.Hi)
+        End Select
+    End Sub
+
     Private Sub frmRate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
         If _hotKeyStatus = HotKeyStates.On Then
             _hotKeyStatus = HotKeyStates.TempOff

@@ -74,6 +74,7 @@ Public Class frmRigid
         For Each but As DistressBoundButton In distressBoundButtons
             AddHandler but.ResetAll, AddressOf ResetAll
             AddHandler but.MouseHover, AddressOf DistressBoundButton_MouseHover
+            AddHandler but.Click, Sub() blnsaved = False
         Next
     End Sub
 
