@@ -352,6 +352,9 @@ Public Class frmRate
                     communication.ClosePort()
                     communication = Nothing
                 End If
+                ' Focus leaves the tab page first: Mono's TabControl fails when the page holding
+                ' the focus is removed.
+                Me.Parent.Parent.Focus()
                 Me.Parent.Dispose()
             End If
         Else
@@ -363,6 +366,7 @@ Public Class frmRate
                 communication.ClosePort()
                 communication = Nothing
             End If
+            Me.Parent.Parent.Focus()
             Me.Parent.Dispose()
         End If
     End Sub

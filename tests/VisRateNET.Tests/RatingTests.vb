@@ -1,9 +1,174 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Rating a road through the forms as frmMain joins them.
+''' Rating a road through the forms as frmMain joins them, then the rules rating rests on.
 ''' </summary>
 Public Class RatingTests
+
+    Public Sub New()
+        TestDatabase.Create()
+    End Sub
+
+    ''' <summary>
+    ''' The program opens its dialogs modally; a timer answers the first shown form that matches,
+    ''' as the rater would, from inside the dialog's message loop.
+    ''' </summary>
+    Private Shared Sub Answer(ByVal matches As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        Dim tm As New Timer()
+        tm.Interval = 50
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                    If f.Visible AndAlso matches(f) Then
+                                        tm.Dispose()
+                                        act(f)
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ''' <summary>
+    ''' File, New Road: fills frmNewRd and presses OK; returns the rating form in the new tab.
+    ''' </summary>
+    Private Shared Function NewRoad(ByVal main As frmMain, ByVal number As String, ByVal lane As Integer, ByVal rigid As Boolean) As frmRate
+        Answer(Function(f) TypeOf f Is frmNewRd,
+               Sub(f)
+                   Dim d As frmNewRd = DirectCast(f, frmNewRd)
+                   d.txtRoadNumber.Text = number
+                   d.txtRoadName.Text = "Main St"
+                   d.txtRater.Text = "AB"
+                   d.txtRdBMP.Text = "0"
+                   d.txtRdEMP.Text = "0.2"
+                   d.txtSegBMP.Text = "0"
+                   d.cboLen.Text = "0.1"
+                   d.cboLane.SelectedIndex = lane
+                   d.radRigid.Checked = rigid
+                   d.btnOk.PerformClick()
+               End Sub)
+        main.mnuNewRoad.PerformClick()
+        Return DirectCast(main.tcRating.SelectedTab.Controls(0), frmRate)
+    End Function
+
+    Private Shared Function Rows(ByVal sql As String) As DataTable
+        Dim dt As New DataTable()
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & TestDatabase.Path)
+            conn.Open()
+            dt.Load(New Mono.Data.Sqlite.SqliteCommand(sql, conn).ExecuteReader())
+        End Using
+        Return dt
+    End Function
+
+    Private Const NB As Integer = 3
+    Private Const SB As Integer = 4
+
+    <Fact>
+    Public Sub NewFlexibleRoadRatedOverTwoSegmentsWritesTwoRows()
+        Using main As New frmMain()
+            main.Show()
+            Dim rate As frmFlex = DirectCast(NewRoad(main, "00042", NB, False), frmFlex)
+            Assert.Equal("Rating road 00042: Main St", main.sbpStatus.Text)
+            rate.btn100.PerformClick()
+            rate.btnA1.PerformClick()
+            rate.btnA1.PerformClick()
+            Assert.Equal("58", rate.lblPSC.Text)
+            ' SAVE / SET NEXT: the next segment is set by hand.
+            Answer(Function(f) TypeOf f Is frmSetSeg,
+                   Sub(f)
+                       DirectCast(f, frmSetSeg).txtSegBMP.Text = "0.1"
+                       DirectCast(f, frmSetSeg).txtLen.Text = "0.1"
+                       DirectCast(f, frmSetSeg).btnOk.PerformClick()
+                   End Sub)
+            rate.btnSet.PerformClick()
+            Assert.Equal(frmRate.SAVEandQUIT, rate.btnSet.Text)
+            rate.btnT1.PerformClick()
+            ' End of a road with a second direction: No closes the form and its tab.
+            Answer(Function(f) TypeOf f Is frmClosing, Sub(f) DirectCast(f, frmClosing).btnNo.PerformClick())
+            rate.btnSet.PerformClick()
+            Assert.Equal(0, main.tcRating.TabPages.Count)
+            Assert.Equal("Ready", main.sbpStatus.Text)
+        End Using
+        Dim dt As DataTable = Rows("select BMP, EMP, Lane, PSC, a1, t1 from SurfaceCondition order by RatingID")
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal({0D, 0.1D, 58, 19, 0}, {CDec(dt.Rows(0)("BMP")), CDec(dt.Rows(0)("EMP")), CDec(dt.Rows(0)("PSC")), CDec(dt.Rows(0)("a1")), CDec(dt.Rows(0)("t1"))})
+        Assert.Equal({0.1D, 0.2D, 95, 0, 1}, {CDec(dt.Rows(1)("BMP")), CDec(dt.Rows(1)("EMP")), CDec(dt.Rows(1)("PSC")), CDec(dt.Rows(1)("a1")), CDec(dt.Rows(1)("t1"))})
+        Assert.Equal("NB - Northbound", dt.Rows(1)("Lane"))
+        ' The dialog's settings are the next road's defaults; the hot keys are kept.
+        Dim props As New clsApplicationProperties()
+        Assert.Equal({"AB", "0.1", "3"}, {props.Rater, props.SegmentLength, CStr(props.LanesRatedIndex)})
+        Assert.Equal(CByte(55), props.A1key)
+    End Sub
+
+    <Fact>
+    Public Sub ReversedRoadWritesDescendingSegments()
+        Using main As New frmMain()
+            main.Show()
+            Dim rate As frmRate = NewRoad(main, "00043", NB, False)
+            rate.btnAuto.PerformClick()
+            ' Yes rates the other direction with the lanes chosen.
+            Answer(Function(f) TypeOf f Is frmClosing,
+                   Sub(f)
+                       DirectCast(f, frmClosing).cboLane.SelectedIndex = SB
+                       DirectCast(f, frmClosing).btnYes.PerformClick()
+                   End Sub)
+            rate.btnSet.PerformClick()
+            Assert.Equal("0.200", rate.lblSegBMP.Text)
+            rate.btnAuto.PerformClick()
+            Answer(Function(f) f.Text = "Ratings Complete", Sub(f) f.Close())
+            rate.btnSet.PerformClick()
+            Assert.Equal(0, main.tcRating.TabPages.Count)
+        End Using
+        Dim dt As DataTable = Rows("select BMP, EMP, Lane from SurfaceCondition order by RatingID")
+        Assert.Equal({"0.0-0.1 NB", "0.1-0.2 NB", "0.1-0.2 SB", "0.0-0.1 SB"},
+                     dt.Rows.Cast(Of DataRow).Select(Function(r) String.Format("{0:0.0}-{1:0.0} {2}", CDec(r("BMP")), CDec(r("EMP")), CStr(r("Lane")).Substring(0, 2))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SetSegmentRefusesABmpOutsideTheRoad()
+        Dim stillOpen As Boolean
+        Dim marked As Drawing.Color
+        Using main As New frmMain()
+            main.Show()
+            Dim rate As frmRate = NewRoad(main, "00044", NB, True)
+            Assert.IsType(Of frmRigid)(rate)
+            Answer(Function(f) TypeOf f Is frmSetSeg,
+                   Sub(f)
+                       Dim d As frmSetSeg = DirectCast(f, frmSetSeg)
+                       d.txtSegBMP.Text = "0.5"
+                       d.txtLen.Text = "0.1"
+                       d.btnOk.PerformClick()
+                       stillOpen = d.Visible
+                       marked = d.txtSegBMP.BackColor
+                       d.btnCancel.PerformClick()
+                   End Sub)
+            rate.btnSet.PerformClick()
+            Assert.Equal("0.000", rate.lblSegBMP.Text)
+        End Using
+        Assert.True(stillOpen)
+        Assert.Equal(Drawing.Color.Yellow, marked)
+        Assert.Equal(0, Rows("select RatingID from SurfaceCondition").Rows.Count)
+    End Sub
+
+    Private Shared Sub Press(ByVal rate As frmRate, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rate, New Object() {New KeyEventArgs(key)})
+    End Sub
+
+    <Fact>
+    Public Sub HotKeyAddsToItsDistressOnlyWhileHotKeysAreOn()
+        Using main As New frmMain()
+            main.Show()
+            Dim rate As frmFlex = DirectCast(NewRoad(main, "00045", NB, False), frmFlex)
+            rate.btn50.PerformClick()
+            ' The shipped properties hold 7 for low alligator; the keypad 7 counts as 7.
+            Press(rate, Keys.NumPad7)
+            Assert.Equal("50 FT", rate.btnA1.Text)
+            rate.btnHotKeys.PerformClick()
+            Assert.Equal(frmRate.HotKeyStates.Off, rate.HotKeyState)
+            Press(rate, Keys.D7)
+            Assert.Equal("50 FT", rate.btnA1.Text)
+            rate.blnsaved = True
+        End Using
+    End Sub
 
     ''' <summary>
     ''' Holding a button raises MouseDown on it; the control's timer then runs until the button is
@@ -67,6 +232,29 @@ Public Class RatingTests
         Assert.Equal("", r.ToString(DistressBase.Severity.Low))
         r.Undo()
         Assert.Equal("WHL", r.ToString(DistressBase.Severity.Low))
+    End Sub
+
+    <Fact>
+    Public Sub PscFollowsTheWeightedDistressesAndStopsAtZero()
+        Dim road As New clsRoadInfo(42, "Main St", 0D, 1D, 0D, 1D, "NB - Northbound", "AB", New clsApplicationProperties())
+        Dim d As New FlexibleSegemtDistresses(road)
+        ' 10% medium alligator on a mile: 1056 of 10560 feet.
+        d.Alligator.Increment(5280, 1056, DistressBase.Severity.Medium)
+        Assert.Equal(60, d.PSC)
+        d.Alligator.Increment(5280, 10560, DistressBase.Severity.Hi)
+        Assert.Equal(0, d.PSC)
+    End Sub
+
+    <Fact>
+    Public Sub StepNextBmpShortensTheLastSegmentToTheRoadsEnd()
+        Dim road As New clsRoadInfo(42, "Main St", 0D, 0.25D, 0D, 0.1D, "NB - Northbound", "AB", New clsApplicationProperties())
+        road.StepNextBMP()
+        road.StepNextBMP()
+        Assert.Equal({0.2D, 0.05D, 0.25D}, {road.SegBMP, road.SegLength, road.SegEMP})
+        Dim back As New clsRoadInfo(42, "Main St", 0.25D, 0D, 0.25D, 0.1D, "SB - Southbound", "AB", New clsApplicationProperties(), True)
+        back.StepNextBMP()
+        back.StepNextBMP()
+        Assert.Equal({0.05D, 0.05D, 0D}, {back.SegBMP, back.SegLength, back.SegEMP})
     End Sub
 
 End Class
