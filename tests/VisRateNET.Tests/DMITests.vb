@@ -72,4 +72,78 @@ Public Class DMITests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A timer on the form thread acts on the first shown form that matches, from inside the
+    ''' modal loop that shows it, as the rater would.
+    ''' </summary>
+    Private Shared Sub Answer(ByVal matches As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        Dim tm As New Timer()
+        tm.Interval = 50
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                    If f.Visible AndAlso matches(f) Then
+                                        tm.Dispose()
+                                        act(f)
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+    End Sub
+
+    <Fact>
+    Public Sub RunningTheDMISavesAndAdvancesEachSegmentAtItsEndUntilHold()
+        TestDatabase.Create()
+        For Each reversed As Boolean In {False, True}
+            Using dmi As New SimulatedDMI("0.3", "60"), main As New frmMain()
+                Environment.SetEnvironmentVariable("VISRATE_DMI_PORT", dmi.Port)
+                main.Show()
+                ' New Road with Use DMI on the simulator's port; Continue once the DMI is set.
+                Answer(Function(f) TypeOf f Is frmNewRd,
+                       Sub(f)
+                           Dim d As frmNewRd = DirectCast(f, frmNewRd)
+                           d.txtRoadNumber.Text = "00050"
+                           d.txtRoadName.Text = "Main St"
+                           d.txtRater.Text = "AB"
+                           d.chkReverse.Checked = reversed
+                           d.txtRdBMP.Text = If(reversed, "0.1", "0")
+                           d.txtRdEMP.Text = If(reversed, "0", "0.1")
+                           d.txtSegBMP.Text = d.txtRdBMP.Text
+                           d.cboLen.Text = "0.01"
+                           d.cboLane.SelectedIndex = 3
+                           d.chkDMI.Checked = True
+                           d.cboSerial.SelectedItem = dmi.Port
+                           Answer(Function(g) TypeOf g Is DMI_Initialize AndAlso DirectCast(g, DMI_Initialize).btnContinue.Enabled,
+                                  Sub(g) DirectCast(g, DMI_Initialize).btnContinue.PerformClick())
+                           d.btnOk.PerformClick()
+                       End Sub)
+                main.mnuNewRoad.PerformClick()
+                Dim rate As frmRate = DirectCast(main.tcRating.SelectedTab.Controls(0), frmRate)
+                rate.btnRun.PerformClick()
+                ' 0.01 mile on from the start the first segment is saved and the next one begins.
+                WaitFor(Function() rate.RoadInfo.SegBMP = If(reversed, 0.09D, 0.01D))
+                rate.btnHold.PerformClick()
+                WaitFor(Function() rate.DMI_Stopped)
+                Dim reads As Func(Of Integer) = Function() dmi.Log.Split(New String() {"< :R:T"}, StringSplitOptions.None).Length
+                Dim start As DateTime = DateTime.Now.AddMilliseconds(300)
+                WaitFor(Function() DateTime.Now > start)
+                Dim held As Integer = reads()
+                start = DateTime.Now.AddMilliseconds(300)
+                WaitFor(Function() DateTime.Now > start)
+                Assert.Equal(held, reads())
+                rate.blnsaved = True
+            End Using
+        Next
+        Assert.Equal("0.00-0.01 0.09-0.10", String.Join(" ", Rows("select BMP, EMP from SurfaceCondition order by RatingID")))
+    End Sub
+
+    Private Shared Function Rows(ByVal sql As String) As String()
+        Dim dt As New DataTable()
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & TestDatabase.Path)
+            conn.Open()
+            dt.Load(New Mono.Data.Sqlite.SqliteCommand(sql, conn).ExecuteReader())
+        End Using
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) String.Format("{0:0.00}-{1:0.00}", CDec(r(0)), CDec(r(1)))).ToArray()
+    End Function
+
 End Class
