@@ -232,6 +232,9 @@ Public Class Speak
             Exit Sub
         End If
         If e.Result Is Nothing Then
+            ' Nothing was heard before the initial silence timeout, or nothing a grammar holds:
+            ' listening goes on.
+            If Listen Then ToggleRecognizerOnOff(True)
             Exit Sub
         End If
         ' Confidence must be strictly above 0.85, so a result at exactly 0.85 is dropped.
@@ -364,7 +367,7 @@ Public Class Speak
                         Throw New ArgumentException("Invalid misc command phrase detected.", String.Format("Phrase={0}", e.Result.Text))
                 End Select
         End Select
-        ' The recognizer only restarts when Listen is still True. The early exits above also skip
+        ' The recognizer only restarts when Listen is still True. The other early exits above skip
         ' this restart.
         If Listen Then
             ToggleRecognizerOnOff(True)

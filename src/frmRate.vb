@@ -25,7 +25,7 @@ Public Class frmRate
     ''' </summary>
     Private doWarning As Boolean = True
     Protected voice As System.Speech.Synthesis.SpeechSynthesizer
-    Protected speech As Speak
+    Protected WithEvents speech As Speak
     Private dmiStopped As Boolean = False
     Private props As clsApplicationProperties
     Protected distressBoundButtons As System.Collections.Generic.List(Of DistressBoundButton)
@@ -43,6 +43,8 @@ Public Class frmRate
     Private _hotKeyStatus As HotKeyStates
     Private Delegate Sub IncrementSegmentDelegate()
     Private Delegate Sub SetControlTextDelegate(ByVal ctrl As Control, ByVal text As String)
+    Private Delegate Sub SetSpeechImageDelegate(ByVal key As String)
+    Private Delegate Sub SpeechCommandDelegate(ByVal cmd As Speak.MiscCommand)
 
 #End Region
 
@@ -59,6 +61,10 @@ Public Class frmRate
             _roadInfo = RoadInfo
 
             voice = New System.Speech.Synthesis.SpeechSynthesizer
+            If props.UseVoice Then
+                speech = New Speak
+                Panel6.Visible = True
+            End If
 
             _hotKeyStatus = HotKeyStates.On
             ' The DMI starts on its own thread, running alongside InitInterface.
@@ -886,6 +892,53 @@ Public Class frmRate
 
     Private Sub btn300_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn300.Click
         nudInc.Value = 300
+    End Sub
+#End Region
+
+#Region "Speech"
+    ''' <summary>
+    ''' Speak raises its events on the recognizer's thread, so the form is changed through Invoke.
+    ''' </summary>
+    Private Sub speech_RecognizerAudioStateChanged(ByVal state As System.Speech.Recognition.AudioState) Handles speech.RecognizerAudioStateChanged
+        SetControlText(lblAudioState, state.ToString)
+    End Sub
+
+    Private Sub speech_StartedListening() Handles speech.StartedListening
+        SetSpeechImage("sound_on.png")
+    End Sub
+
+    Private Sub speech_StoppedListening() Handles speech.StoppedListening
+        SetSpeechImage("sound_off.png")
+    End Sub
+
+    Private Sub SetSpeechImage(ByVal key As String)
+        If picSpeech.InvokeRequired Then
+            picSpeech.Invoke(New SetSpeechImageDelegate(AddressOf SetSpeechImage), key)
+        Else
+            picSpeech.Image = imgSpeech.Images(key)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Undo is not routed: neither rating form overrides it. Stop only works the DMI.
+    ''' </summary>
+    Private Sub speech_MiscCommandPhraseDetected(ByVal cmd As Speak.MiscCommand) Handles speech.MiscCommandPhraseDetected
+        If Me.InvokeRequired Then
+            Me.Invoke(New SpeechCommandDelegate(AddressOf speech_MiscCommandPhraseDetected), cmd)
+        ElseIf cmd = Speak.MiscCommand.Auto_Next Then
+            AutoNext()
+        ElseIf cmd = Speak.MiscCommand.Stop AndAlso RoadInfo.UseDMI Then
+            ToggleRunHold()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The recognizer is let go of before it stops, so its last events reach no disposed control.
+    ''' </summary>
+    Private Sub frmRate_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        Dim recognizer As Speak = speech
+        speech = Nothing
+        If recognizer IsNot Nothing Then recognizer.Dispose()
     End Sub
 #End Region
 End Class
