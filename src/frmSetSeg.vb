@@ -229,7 +229,9 @@ Public Class frmSetSeg
                             ' Taken before the parent closes so the new form can go into the same
                             ' tab control.
                             Dim x As TabControl = CType(myparent.ParentForm, frmMain).tcRating
-                            myparent.Close()
+                            ' Closed once this dialog is gone: Mono ignores Close on a form that a
+                            ' modal dialog has disabled.
+                            myparent.BeginInvoke(New MethodInvoker(AddressOf myparent.Close))
                             Dim frm As New frmFlex(ri)
                             ' A Form must not be top-level to be added as a child control, or
                             ' Controls.Add throws.
@@ -252,7 +254,7 @@ Public Class frmSetSeg
                                      CType(myparent, frmFlex).RoadInfo.RoadBMP, CType(myparent, frmFlex).RoadInfo.RoadEMP, _
                                      CType(txtSegBMP.Text, Decimal), CType(txtLen.Text, Decimal), CType(cboLane.SelectedItem, String), CType(myparent, frmFlex).RoadInfo.Rater, props, CType(myparent, frmFlex).RoadInfo.IsReversed, True, myparent.RoadInfo.UseDMI, myparent.RoadInfo.SerialPort, myparent.RoadInfo.CalibrationRatio)
                             Dim x As TabControl = CType(myparent.ParentForm, frmMain).tcRating
-                            myparent.Close()
+                            myparent.BeginInvoke(New MethodInvoker(AddressOf myparent.Close))
                             Dim frm As New frmRigid(ri)
                             frm.TopLevel = False
                             Dim tp As New TabPage(String.Format("{0}: {1} {2} - {3} {4}", frm.RoadInfo.RoadNumber, frm.RoadInfo.RoadName, frm.RoadInfo.RoadBMP, frm.RoadInfo.RoadEMP, frm.RoadInfo.Lanes))

@@ -124,7 +124,7 @@ Public Class RatingTests
     End Sub
 
     <Fact>
-    Public Sub SetSegmentRefusesABmpOutsideTheRoad()
+    Public Sub SetSegmentRefusesABmpOutsideTheRoadAndChangesPavement()
         Dim stillOpen As Boolean
         Dim marked As Drawing.Color
         Using main As New frmMain()
@@ -139,14 +139,21 @@ Public Class RatingTests
                        d.btnOk.PerformClick()
                        stillOpen = d.Visible
                        marked = d.txtSegBMP.BackColor
-                       d.btnCancel.PerformClick()
+                       ' Flexible from here on: the rigid form gives way to a flexible one.
+                       d.txtSegBMP.Text = "0.1"
+                       d.radFlex.Checked = True
+                       Answer(Function(m) m.Text = "Info", Sub(m) m.DialogResult = DialogResult.Yes)
+                       d.btnOk.PerformClick()
                    End Sub)
             rate.btnSet.PerformClick()
-            Assert.Equal("0.000", rate.lblSegBMP.Text)
+            Application.DoEvents()
+            Assert.Equal(1, main.tcRating.TabPages.Count)
+            Dim flex As frmFlex = DirectCast(main.tcRating.TabPages(0).Controls(0), frmFlex)
+            Assert.Equal(0.1D, flex.RoadInfo.SegBMP)
         End Using
         Assert.True(stillOpen)
         Assert.Equal(Drawing.Color.Yellow, marked)
-        Assert.Equal(0, Rows("select RatingID from SurfaceCondition").Rows.Count)
+        Assert.Equal(1L, TestDatabase.Scalar("select count(*) from SurfaceCondition where RigidRatingFlag = 1 and BMP = 0 and EMP = 0.1"))
     End Sub
 
     Private Shared Sub Press(ByVal rate As frmRate, ByVal key As Keys)
