@@ -358,6 +358,9 @@ Public Class frmRate
                     communication.ClosePort()
                     communication = Nothing
                 End If
+                ' Focus leaves the tab page first: Mono's TabControl fails when the page holding
+                ' the focus is removed.
+                Me.Parent.Parent.Focus()
                 Me.Parent.Dispose()
             End If
         Else
@@ -369,6 +372,7 @@ Public Class frmRate
                 communication.ClosePort()
                 communication = Nothing
             End If
+            Me.Parent.Parent.Focus()
             Me.Parent.Dispose()
         End If
     End Sub
@@ -832,6 +836,28 @@ Public Class frmRate
             _hotKeyStatus = HotKeyStates.On
             btnHotKeys.ImageIndex = 0
         End If
+    End Sub
+
+    ''' <summary>
+    ''' KeyPreview brings every key here first. While hot keys are On, a key (keypad digits taken as
+    ''' top-row digits) that equals one of the properties' hot keys adds to that distress.
+    ''' </summary>
+    Private Sub frmRate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If _hotKeyStatus <> HotKeyStates.On Then Exit Sub
+        Select Case ConvertNumPadKey(e.KeyCode)
+            Case props.T1key : ProcessHotKeyCommand("Transverse", DistressBase.Severity.Low)
+            Case props.T2key : ProcessHotKeyCommand("Transverse", DistressBase.Severity.Medium)
+            Case props.T3key : ProcessHotKeyCommand("Transverse", DistressBase.Severity.Hi)
+            Case props.L1key : ProcessHotKeyCommand("Longitudinal", DistressBase.Severity.Low)
+            Case props.L2key : ProcessHotKeyCommand("Longitudinal", DistressBase.Severity.Medium)
+            Case props.L3key : ProcessHotKeyCommand("Longitudinal", DistressBase.Severity.Hi)
+            Case props.A1key : ProcessHotKeyCommand("Alligator", DistressBase.Severity.Low)
+            Case props.A2key : ProcessHotKeyCommand("Alligator", DistressBase.Severity.Medium)
+            Case props.A3key : ProcessHotKeyCommand("Alligator", DistressBase.Severity.Hi)
+            Case props.P1key : ProcessHotKeyCommand("Patching", DistressBase.Severity.Low)
+            Case props.P2key : ProcessHotKeyCommand("Patching", DistressBase.Severity.Medium)
+            Case props.P3key : ProcessHotKeyCommand("Patching", DistressBase.Severity.Hi)
+        End Select
     End Sub
 
     Private Sub frmRate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
