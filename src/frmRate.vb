@@ -178,6 +178,9 @@ Public Class frmRate
 
                 ResetStorage()
             End If
+            ' A dialog is not disposed when it closes; left to the finalizer, Mono lays out its
+            ' owner, which may be gone by then.
+            i.Dispose()
         ElseIf btnSet.Text = SAVEandQUIT Then
             WriteToDB()
             lblPSC.Text = "100"
@@ -199,7 +202,7 @@ Public Class frmRate
                 End If
 
                 Me.ResetStorage()
-                a = Nothing
+                a.Dispose()
             End If
         Else
             MessageBox.Show("Error")

@@ -240,6 +240,7 @@ Public Class frmSetSeg
                             Dim tp As New TabPage(String.Format("{0}: {1} {2} - {3} {4}", frm.RoadInfo.RoadNumber, frm.RoadInfo.RoadName, frm.RoadInfo.RoadBMP, frm.RoadInfo.RoadEMP, frm.RoadInfo.Lanes))
                             tp.Controls.Add(frm)
                             x.TabPages.Add(tp)
+                            x.SelectedTab = tp
                             frm.Dock = DockStyle.Fill
                             frm.Show()
                             Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -260,6 +261,7 @@ Public Class frmSetSeg
                             Dim tp As New TabPage(String.Format("{0}: {1} {2} - {3} {4}", frm.RoadInfo.RoadNumber, frm.RoadInfo.RoadName, frm.RoadInfo.RoadBMP, frm.RoadInfo.RoadEMP, frm.RoadInfo.Lanes))
                             tp.Controls.Add(frm)
                             x.TabPages.Add(tp)
+                            x.SelectedTab = tp
                             frm.Dock = DockStyle.Fill
                             frm.Show()
                             Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -4,9 +4,18 @@ Imports System.Reflection
 ''' Rating a road through the forms as frmMain joins them, then the rules rating rests on.
 ''' </summary>
 Public Class RatingTests
+    Implements IDisposable
+
+    Private ReadOnly main As frmMain
 
     Public Sub New()
         TestDatabase.Create()
+        main = New frmMain()
+        main.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.Dispose()
     End Sub
 
     ''' <summary>
@@ -31,7 +40,7 @@ Public Class RatingTests
     ''' <summary>
     ''' File, New Road: fills frmNewRd and presses OK; returns the rating form in the new tab.
     ''' </summary>
-    Private Shared Function NewRoad(ByVal main As frmMain, ByVal number As String, ByVal lane As Integer, ByVal rigid As Boolean) As frmRate
+    Private Function NewRoad(ByVal number As String, ByVal lane As Integer, ByVal rigid As Boolean) As frmRate
         Answer(Function(f) TypeOf f Is frmNewRd,
                Sub(f)
                    Dim d As frmNewRd = DirectCast(f, frmNewRd)
@@ -64,30 +73,27 @@ Public Class RatingTests
 
     <Fact>
     Public Sub NewFlexibleRoadRatedOverTwoSegmentsWritesTwoRows()
-        Using main As New frmMain()
-            main.Show()
-            Dim rate As frmFlex = DirectCast(NewRoad(main, "00042", NB, False), frmFlex)
-            Assert.Equal("Rating road 00042: Main St", main.sbpStatus.Text)
-            rate.btn100.PerformClick()
-            rate.btnA1.PerformClick()
-            rate.btnA1.PerformClick()
-            Assert.Equal("58", rate.lblPSC.Text)
-            ' SAVE / SET NEXT: the next segment is set by hand.
-            Answer(Function(f) TypeOf f Is frmSetSeg,
-                   Sub(f)
-                       DirectCast(f, frmSetSeg).txtSegBMP.Text = "0.1"
-                       DirectCast(f, frmSetSeg).txtLen.Text = "0.1"
-                       DirectCast(f, frmSetSeg).btnOk.PerformClick()
-                   End Sub)
-            rate.btnSet.PerformClick()
-            Assert.Equal(frmRate.SAVEandQUIT, rate.btnSet.Text)
-            rate.btnT1.PerformClick()
-            ' End of a road with a second direction: No closes the form and its tab.
-            Answer(Function(f) TypeOf f Is frmClosing, Sub(f) DirectCast(f, frmClosing).btnNo.PerformClick())
-            rate.btnSet.PerformClick()
-            Assert.Equal(0, main.tcRating.TabPages.Count)
-            Assert.Equal("Ready", main.sbpStatus.Text)
-        End Using
+        Dim rate As frmFlex = DirectCast(NewRoad("00042", NB, False), frmFlex)
+        Assert.Equal("Rating road 00042: Main St", main.sbpStatus.Text)
+        rate.btn100.PerformClick()
+        rate.btnA1.PerformClick()
+        rate.btnA1.PerformClick()
+        Assert.Equal("58", rate.lblPSC.Text)
+        ' SAVE / SET NEXT: the next segment is set by hand.
+        Answer(Function(f) TypeOf f Is frmSetSeg,
+               Sub(f)
+                   DirectCast(f, frmSetSeg).txtSegBMP.Text = "0.1"
+                   DirectCast(f, frmSetSeg).txtLen.Text = "0.1"
+                   DirectCast(f, frmSetSeg).btnOk.PerformClick()
+               End Sub)
+        rate.btnSet.PerformClick()
+        Assert.Equal(frmRate.SAVEandQUIT, rate.btnSet.Text)
+        rate.btnT1.PerformClick()
+        ' End of a road with a second direction: No closes the form and its tab.
+        Answer(Function(f) TypeOf f Is frmClosing, Sub(f) DirectCast(f, frmClosing).btnNo.PerformClick())
+        rate.btnSet.PerformClick()
+        Assert.Equal(0, main.tcRating.TabPages.Count)
+        Assert.Equal("Ready", main.sbpStatus.Text)
         Dim dt As DataTable = Rows("select BMP, EMP, Lane, PSC, a1, t1 from SurfaceCondition order by RatingID")
         Assert.Equal(2, dt.Rows.Count)
         Assert.Equal({0D, 0.1D, 58, 19, 0}, {CDec(dt.Rows(0)("BMP")), CDec(dt.Rows(0)("EMP")), CDec(dt.Rows(0)("PSC")), CDec(dt.Rows(0)("a1")), CDec(dt.Rows(0)("t1"))})
@@ -101,23 +107,20 @@ Public Class RatingTests
 
     <Fact>
     Public Sub ReversedRoadWritesDescendingSegments()
-        Using main As New frmMain()
-            main.Show()
-            Dim rate As frmRate = NewRoad(main, "00043", NB, False)
-            rate.btnAuto.PerformClick()
-            ' Yes rates the other direction with the lanes chosen.
-            Answer(Function(f) TypeOf f Is frmClosing,
-                   Sub(f)
-                       DirectCast(f, frmClosing).cboLane.SelectedIndex = SB
-                       DirectCast(f, frmClosing).btnYes.PerformClick()
-                   End Sub)
-            rate.btnSet.PerformClick()
-            Assert.Equal("0.200", rate.lblSegBMP.Text)
-            rate.btnAuto.PerformClick()
-            Answer(Function(f) f.Text = "Ratings Complete", Sub(f) f.Close())
-            rate.btnSet.PerformClick()
-            Assert.Equal(0, main.tcRating.TabPages.Count)
-        End Using
+        Dim rate As frmRate = NewRoad("00043", NB, False)
+        rate.btnAuto.PerformClick()
+        ' Yes rates the other direction with the lanes chosen.
+        Answer(Function(f) TypeOf f Is frmClosing,
+               Sub(f)
+                   DirectCast(f, frmClosing).cboLane.SelectedIndex = SB
+                   DirectCast(f, frmClosing).btnYes.PerformClick()
+               End Sub)
+        rate.btnSet.PerformClick()
+        Assert.Equal("0.200", rate.lblSegBMP.Text)
+        rate.btnAuto.PerformClick()
+        Answer(Function(f) f.Text = "Ratings Complete", Sub(f) f.Close())
+        rate.btnSet.PerformClick()
+        Assert.Equal(0, main.tcRating.TabPages.Count)
         Dim dt As DataTable = Rows("select BMP, EMP, Lane from SurfaceCondition order by RatingID")
         Assert.Equal({"0.0-0.1 NB", "0.1-0.2 NB", "0.1-0.2 SB", "0.0-0.1 SB"},
                      dt.Rows.Cast(Of DataRow).Select(Function(r) String.Format("{0:0.0}-{1:0.0} {2}", CDec(r("BMP")), CDec(r("EMP")), CStr(r("Lane")).Substring(0, 2))).ToArray())
@@ -127,30 +130,28 @@ Public Class RatingTests
     Public Sub SetSegmentRefusesABmpOutsideTheRoadAndChangesPavement()
         Dim stillOpen As Boolean
         Dim marked As Drawing.Color
-        Using main As New frmMain()
-            main.Show()
-            Dim rate As frmRate = NewRoad(main, "00044", NB, True)
-            Assert.IsType(Of frmRigid)(rate)
-            Answer(Function(f) TypeOf f Is frmSetSeg,
-                   Sub(f)
-                       Dim d As frmSetSeg = DirectCast(f, frmSetSeg)
-                       d.txtSegBMP.Text = "0.5"
-                       d.txtLen.Text = "0.1"
-                       d.btnOk.PerformClick()
-                       stillOpen = d.Visible
-                       marked = d.txtSegBMP.BackColor
-                       ' Flexible from here on: the rigid form gives way to a flexible one.
-                       d.txtSegBMP.Text = "0.1"
-                       d.radFlex.Checked = True
-                       Answer(Function(m) m.Text = "Info", Sub(m) m.DialogResult = DialogResult.Yes)
-                       d.btnOk.PerformClick()
-                   End Sub)
-            rate.btnSet.PerformClick()
-            Application.DoEvents()
-            Assert.Equal(1, main.tcRating.TabPages.Count)
-            Dim flex As frmFlex = DirectCast(main.tcRating.TabPages(0).Controls(0), frmFlex)
-            Assert.Equal(0.1D, flex.RoadInfo.SegBMP)
-        End Using
+        Dim rate As frmRate = NewRoad("00044", NB, True)
+        Assert.IsType(Of frmRigid)(rate)
+        Answer(Function(f) TypeOf f Is frmSetSeg,
+               Sub(f)
+                   Dim d As frmSetSeg = DirectCast(f, frmSetSeg)
+                   d.txtSegBMP.Text = "0.5"
+                   d.txtLen.Text = "0.1"
+                   d.btnOk.PerformClick()
+                   stillOpen = d.Visible
+                   marked = d.txtSegBMP.BackColor
+                   ' Flexible from here on: the rigid form gives way to a flexible one.
+                   d.txtSegBMP.Text = "0.1"
+                   d.radFlex.Checked = True
+                   Answer(Function(m) m.Text = "Info", Sub(m) m.DialogResult = DialogResult.Yes)
+                   d.btnOk.PerformClick()
+               End Sub)
+        rate.btnSet.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(1, main.tcRating.TabPages.Count)
+        Dim flex As frmFlex = DirectCast(main.tcRating.TabPages(0).Controls(0), frmFlex)
+        Assert.Equal(0.1D, flex.RoadInfo.SegBMP)
+        Assert.True(flex.Visible)
         Assert.True(stillOpen)
         Assert.Equal(Drawing.Color.Yellow, marked)
         Assert.Equal(1L, TestDatabase.Scalar("select count(*) from SurfaceCondition where RigidRatingFlag = 1 and BMP = 0 and EMP = 0.1"))
@@ -162,19 +163,16 @@ Public Class RatingTests
 
     <Fact>
     Public Sub HotKeyAddsToItsDistressOnlyWhileHotKeysAreOn()
-        Using main As New frmMain()
-            main.Show()
-            Dim rate As frmFlex = DirectCast(NewRoad(main, "00045", NB, False), frmFlex)
-            rate.btn50.PerformClick()
-            ' The shipped properties hold 7 for low alligator; the keypad 7 counts as 7.
-            Press(rate, Keys.NumPad7)
-            Assert.Equal("50 FT", rate.btnA1.Text)
-            rate.btnHotKeys.PerformClick()
-            Assert.Equal(frmRate.HotKeyStates.Off, rate.HotKeyState)
-            Press(rate, Keys.D7)
-            Assert.Equal("50 FT", rate.btnA1.Text)
-            rate.blnsaved = True
-        End Using
+        Dim rate As frmFlex = DirectCast(NewRoad("00045", NB, False), frmFlex)
+        rate.btn50.PerformClick()
+        ' The shipped properties hold 7 for low alligator; the keypad 7 counts as 7.
+        Press(rate, Keys.NumPad7)
+        Assert.Equal("50 FT", rate.btnA1.Text)
+        rate.btnHotKeys.PerformClick()
+        Assert.Equal(frmRate.HotKeyStates.Off, rate.HotKeyState)
+        Press(rate, Keys.D7)
+        Assert.Equal("50 FT", rate.btnA1.Text)
+        rate.blnsaved = True
     End Sub
 
     ''' <summary>
