@@ -846,6 +846,7 @@ Public Class frmRate
     ''' top-row digits) that equals one of the properties' hot keys adds to that distress.
     ''' </summary>
     Private Sub frmRate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.F4 AndAlso RoadInfo.UseDMI Then ToggleRunHold()
         If _hotKeyStatus <> HotKeyStates.On Then Exit Sub
         Select Case ConvertNumPadKey(e.KeyCode)
             Case props.T1key : ProcessHotKeyCommand("Transverse", DistressBase.Severity.Low)

@@ -122,7 +122,12 @@ Public Class DMITests
                 rate.btnRun.PerformClick()
                 ' 0.01 mile on from the start the first segment is saved and the next one begins.
                 WaitFor(Function() rate.RoadInfo.SegBMP = If(reversed, 0.09D, 0.01D))
-                rate.btnHold.PerformClick()
+                ' Hold by its button, and on the reversed road by the F4 shortcut.
+                If reversed Then
+                    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rate, {New KeyEventArgs(Keys.F4)})
+                Else
+                    rate.btnHold.PerformClick()
+                End If
                 WaitFor(Function() rate.DMI_Stopped)
                 Dim reads As Func(Of Integer) = Function() dmi.Log.Split(New String() {"< :R:T"}, StringSplitOptions.None).Length
                 Dim start As DateTime = DateTime.Now.AddMilliseconds(300)
