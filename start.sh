@@ -9,5 +9,5 @@ if [ ! -f "$DB" ]; then
     mkdir -p "$(dirname "$DB")"
     sqlite3 "$DB" < src/schema.sql
 fi
-if [ -z "$DISPLAY" ]; then XVFB=(xvfb-run -a -s "-screen 0 1280x1024x24"); fi
+if [ -z "$DISPLAY" ]; then XVFB=(xvfb-run -a -s "-screen 0 1600x1200x24"); fi
 exec "${XVFB[@]}" mono src/bin/Debug/net48/VisRateNET.exe
