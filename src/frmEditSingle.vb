@@ -17,6 +17,7 @@ Public Class frmEditSingle
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         dgRating.EndEdit()
+        BindingContext(dgRating.DataSource).EndCurrentEdit()
         segData.Save()
         Me.DialogResult = DialogResult.OK
     End Sub

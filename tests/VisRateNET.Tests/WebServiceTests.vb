@@ -5,31 +5,27 @@ Public Class WebServiceTests
     Implements IClassFixture(Of WebServiceTests.ServiceStandIn)
 
     ''' <summary>
-    ''' The stand-in on a free loopback port with its own copy of the data file, for the tests of
-    ''' this class; the test configuration's client endpoint is pointed at that port.
+    ''' The stand-in on a free loopback port (it picks one for port 0) with its own copy of the data
+    ''' file, for the tests of this class; the test configuration's client endpoint is pointed at it.
     ''' </summary>
     Public Class ServiceStandIn
         Implements IDisposable
         Private ReadOnly server As Process
 
         Public Sub New()
-            Dim free As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
-            free.Start()
-            Dim port As Integer = CType(free.LocalEndpoint, System.Net.IPEndPoint).Port
-            free.Stop()
             Dim folder As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/VisRateService"))
             Dim data As String = IO.Path.GetTempFileName()
             IO.File.Copy(IO.Path.Combine(folder, "VisRateData.xml"), data, True)
-            Dim info As New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}""", IO.Path.Combine(folder, "bin/Debug/net48/VisRateService.exe"), port, data))
+            Dim info As New ProcessStartInfo("mono", String.Format("""{0}"" 0 ""{1}""", IO.Path.Combine(folder, "bin/Debug/net48/VisRateService.exe"), data))
             info.UseShellExecute = False
             info.RedirectStandardOutput = True
             server = Process.Start(info)
-            Assert.StartsWith("VisRateService listening", server.StandardOutput.ReadLine())
+            Dim address As String = Text.RegularExpressions.Regex.Match(server.StandardOutput.ReadLine(), "http://\S+").Value
 
-            ' Mono reads the configuration file once, at its first use, and never again: this
-            ' runs before any test of the assembly calls the service.
-            Dim config As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
-            IO.File.WriteAllText(config, Text.RegularExpressions.Regex.Replace(IO.File.ReadAllText(config), "127\.0\.0\.1:\d+", "127.0.0.1:" & port))
+            ' Mono reads the configuration file once, at its first use, and lets the loaded
+            ' client section be changed.
+            Dim clients As ServiceModel.Configuration.ClientSection = DirectCast(Configuration.ConfigurationManager.GetSection("system.serviceModel/client"), ServiceModel.Configuration.ClientSection)
+            clients.Endpoints(0).Address = New Uri(address)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -37,10 +33,124 @@ Public Class WebServiceTests
         End Sub
     End Class
 
+    Public Sub New()
+        TestDatabase.Create()
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(ByVal form As Form, ByVal name As String) As T
+        Return DirectCast(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>
+    ''' Pumps the form messages until the condition holds, for at most 20 seconds.
+    ''' </summary>
+    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim until As DateTime = DateTime.Now.AddSeconds(20)
+        While Not condition() AndAlso DateTime.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(condition())
+    End Sub
+
+    ''' <summary>
+    ''' Runs a call to the service on a worker thread, as the forms do (BeginInvoke): on the form
+    ''' thread Mono's client waits for the reply on the thread it blocks.
+    ''' </summary>
+    Private Shared Sub OnWorker(ByVal work As Threading.ThreadStart)
+        Dim worker As New Threading.Thread(work)
+        worker.Start()
+        worker.Join()
+    End Sub
+
+    Private Shared Function Count(ByVal sql As String, ByVal ParamArray values() As Object) As Long
+        Return CLng(TestDatabase.Scalar(sql, values))
+    End Function
+
+    Private Shared Sub AddRating(ByVal id As Integer, ByVal road As Integer, ByVal bmp As Double, ByVal emp As Double)
+        TestDatabase.Execute("insert into surfacecondition (RatingID, RoadNumber, RoadName, DateRated, BMP, EMP, Lane, Rater, PSC) values (?, ?, 'Road', ?, ?, ?, 'NB - Northbound', 'AB', 80)", id, road, New Date(2024, 6, 3), bmp, emp)
+    End Sub
+
     <Fact>
     Public Sub ValidationAcceptsAHeldCountyAndRefusesAnother()
-        Assert.True(DownloadData.ValidateUser(1034, "rater", "secret"))
-        Assert.False(DownloadData.ValidateUser(1001, "rater", "secret"))
+        Dim held, other As Boolean
+        OnWorker(Sub() held = DownloadData.ValidateUser(1034, "rater", "secret"))
+        OnWorker(Sub() other = DownloadData.ValidateUser(1001, "rater", "secret"))
+        Assert.True(held)
+        Assert.False(other)
+    End Sub
+
+    <Fact>
+    Public Sub DownloadFillsTheLocalTablesWithAllRoadsOrADistrictsRoads()
+        OnWorker(Sub() DownloadData.DownloadRoadLog(1034, "rater", "secret", "", "", ""))
+        Assert.Equal(5L, Count("select count(*) from roads"))
+        Assert.Equal(5L, Count("select count(*) from lastpsc"))
+        Assert.Equal(9L, Count("select count(*) from referencepoints"))
+
+        ' District 2 checked in frmDownload's filter list.
+        Dim download As New frmDownload(New clsApplicationProperties())
+        download.Show()
+        Find(Of ComboBox)(download, "cboCounty").SelectedIndex = 33
+        Find(Of TextBox)(download, "txtUserName").Text = "rater"
+        Find(Of TextBox)(download, "txtPassword").Text = "secret"
+        Find(Of Button)(download, "btnStart").PerformClick()
+        WaitFor(Function() Find(Of Panel)(download, "pnlFilter").Visible)
+        Dim districts As CheckedListBox = Find(Of CheckedListBox)(download, "lstMaintDist")
+        Assert.Equal("All", districts.GetItemText(districts.Items(0)))
+        districts.SetItemChecked(2, True)
+        Find(Of Button)(download, "btnContinue").PerformClick()
+        WaitFor(Function() Find(Of Panel)(download, "pnlFinished").Visible)
+        download.Close()
+        Assert.Equal("102,103", String.Join(",", TestDatabase.Scalar("select group_concat(RoadNumber) from (select RoadNumber from roads order by RoadNumber)")))
+        Assert.Equal(5L, Count("select count(*) from lastpsc"))
+    End Sub
+
+    <Fact>
+    Public Sub UploadMarksTheRefusedRatingFailedAndSendsItAgainOnceMended()
+        AddRating(1, 201, 1.0, 1.5)
+        AddRating(2, 201, 9.5, 10.0)
+        OnWorker(Sub() UploadData.UploadSurfaceConditions(1019, "rater", "secret"))
+        Assert.Equal(1L, Count("select count(*) from surfacecondition where synchFinished and synchError is null and RatingID = 1"))
+        Assert.Equal("Mileposts 9.5 to 10 are not inside road 201 (0.000 to 9.600).", TestDatabase.Scalar("select synchError from surfacecondition where not synchFinished and RatingID = 2"))
+
+        ' Mended through frmEditSingle, as frmUpload's edit link opens it.
+        Dim edit As New frmEditSingle(New clsApplicationProperties(), 2)
+        edit.Show()
+        Find(Of DataGridView)(edit, "dgRating").Rows(0).Cells("EMP").Value = 9.6
+        Find(Of Button)(edit, "btnSave").PerformClick()
+        edit.Close()
+        OnWorker(Sub() UploadData.UploadSurfaceConditions(1019, "rater", "secret"))
+        Assert.Equal(2L, Count("select count(*) from surfacecondition where synchFinished and synchError is null"))
+
+        ' The server keeps the accepted ratings as the road's last PSCs.
+        OnWorker(Sub() DownloadData.DownloadRoadLog(1019, "rater", "secret", "", "", ""))
+        Assert.Equal(1L, Count("select count(*) from lastpsc where RoadNumber = 201 and FromMilepost = 9.5 and ToMilepost = 9.6 and Lane = 'NB' and PSC = 80"))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteOfOneRoadWarnsOfTheUnfinishedUploadAndClearsItsKey()
+        AddRating(1, 101, 1.0, 1.5)
+        AddRating(2, 101, 1.5, 2.0)
+        AddRating(3, 102, 0.0, 0.5)
+        TestDatabase.Execute("update properties set UploadKey = '060324 10:00:00'")
+        Dim delete As New frmDelete(New clsApplicationProperties())
+        delete.Show()
+        Find(Of RadioButton)(delete, "radRoad").Checked = True
+        Find(Of ComboBox)(delete, "cboRoadNumber").SelectedItem = "00101"
+        Dim answer As New Timer With {.Interval = 100, .Enabled = True}
+        Dim warning As String = Nothing
+        AddHandler answer.Tick, Sub()
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                        warning = box.Text
+                                        box.DialogResult = DialogResult.Yes
+                                    Next
+                                End Sub
+        Find(Of Button)(delete, "btnOk").PerformClick()
+        answer.Dispose()
+        Assert.Equal("Upload Not Finished", warning)
+        Assert.Equal(DialogResult.OK, delete.DialogResult)
+        Assert.Equal("3", String.Join(",", TestDatabase.Scalar("select group_concat(RatingID) from surfacecondition")))
+        Assert.Null(UploadData.GetUploadKey())
     End Sub
 
 End Class
