@@ -328,11 +328,12 @@ Public Class frmUpload
 
         'add a link to edit the failed rows
         Dim colEdit As DataGridViewLinkColumn = New DataGridViewLinkColumn()
+        ' Added before its Text is set: Mono's link column throws on Text while it has no grid.
+        dgErrors.Columns.Add(colEdit)
         ' With UseColumnTextForLinkValue, every row shows the same "edit" link text instead of a
         ' bound value.
         colEdit.Text = "edit"
         colEdit.UseColumnTextForLinkValue = True
-        dgErrors.Columns.Add(colEdit)
 
         Dim colRoadNumber As New DataGridViewTextBoxColumn
         With colRoadNumber
@@ -386,6 +387,13 @@ Public Class frmUpload
         ' the UI thread. Controls must not be touched here.
         Me.processed = _processed
         Me.total = _total
+    End Sub
+
+    'Mono's link cells lose UseColumnTextForLinkValue when the grid copies them, so the link
+    'text is given here; without it the link is empty and cannot be clicked.
+    Private Sub dgErrors_CellFormatting(ByVal sender As Object, _
+                                        ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgErrors.CellFormatting
+        If e.ColumnIndex = 0 Then e.Value = "edit"
     End Sub
 
     'The Failures datagrid allows the user to edit the record that failed to upload.

@@ -109,17 +109,26 @@ Public Class WebServiceTests
     Public Sub UploadMarksTheRefusedRatingFailedAndSendsItAgainOnceMended()
         AddRating(1, 201, 1.0, 1.5)
         AddRating(2, 201, 9.5, 10.0)
-        OnWorker(Sub() UploadData.UploadSurfaceConditions(1019, "rater", "secret"))
+        Dim upload As New frmUpload(New clsApplicationProperties())
+        upload.Show()
+        Find(Of ComboBox)(upload, "cboCounty").SelectedIndex = 18
+        Find(Of TextBox)(upload, "txtUserName").Text = "rater"
+        Find(Of TextBox)(upload, "txtPassword").Text = "secret"
+        Find(Of Button)(upload, "btnStart").PerformClick()
+        WaitFor(Function() Find(Of Panel)(upload, "pnlResults").Visible)
         Assert.Equal(1L, Count("select count(*) from surfacecondition where synchFinished and synchError is null and RatingID = 1"))
         Assert.Equal("Mileposts 9.5 to 10 are not inside road 201 (0.000 to 9.600).", TestDatabase.Scalar("select synchError from surfacecondition where not synchFinished and RatingID = 2"))
+        Assert.Equal("edit", Find(Of DataGridView)(upload, "dgErrors").Rows(0).Cells(0).FormattedValue)
 
-        ' Mended through frmEditSingle, as frmUpload's edit link opens it.
+        ' Mended through frmEditSingle, as the edit link opens it, then Try Again.
         Dim edit As New frmEditSingle(New clsApplicationProperties(), 2)
         edit.Show()
         Find(Of DataGridView)(edit, "dgRating").Rows(0).Cells("EMP").Value = 9.6
         Find(Of Button)(edit, "btnSave").PerformClick()
         edit.Close()
-        OnWorker(Sub() UploadData.UploadSurfaceConditions(1019, "rater", "secret"))
+        Find(Of Button)(upload, "btnTryAgain").PerformClick()
+        WaitFor(Function() Find(Of Button)(upload, "btnResultsNext").Enabled)
+        upload.Close()
         Assert.Equal(2L, Count("select count(*) from surfacecondition where synchFinished and synchError is null"))
 
         ' The server keeps the accepted ratings as the road's last PSCs.
