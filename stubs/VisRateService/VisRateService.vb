@@ -76,8 +76,7 @@ Public Class VisRateService
     ''' </summary>
     Private Shared Function AdminRows(ByVal table As String, ByVal adminID As Integer, ByVal ParamArray columns() As String) As DataTable
         Dim view As New DataView(_data.Tables(table), "AdminUnitID = " & adminID, "", DataViewRowState.CurrentRows)
-        Dim result As DataTable = view.ToTable(table, False, columns)
-        Return result
+        Return view.ToTable(table, False, columns)
     End Function
 
     ''' <summary>

@@ -101,7 +101,7 @@ Public Class WebServiceTests
         Find(Of Button)(download, "btnContinue").PerformClick()
         WaitFor(Function() Find(Of Panel)(download, "pnlFinished").Visible)
         download.Close()
-        Assert.Equal("102,103", String.Join(",", TestDatabase.Scalar("select group_concat(RoadNumber) from (select RoadNumber from roads order by RoadNumber)")))
+        Assert.Equal("102,103", CStr(TestDatabase.Scalar("select group_concat(RoadNumber) from (select RoadNumber from roads order by RoadNumber)")))
         Assert.Equal(5L, Count("select count(*) from lastpsc"))
     End Sub
 
@@ -158,7 +158,7 @@ Public Class WebServiceTests
         answer.Dispose()
         Assert.Equal("Upload Not Finished", warning)
         Assert.Equal(DialogResult.OK, delete.DialogResult)
-        Assert.Equal("3", String.Join(",", TestDatabase.Scalar("select group_concat(RatingID) from surfacecondition")))
+        Assert.Equal("3", CStr(TestDatabase.Scalar("select group_concat(RatingID) from surfacecondition")))
         Assert.Null(UploadData.GetUploadKey())
     End Sub
 
