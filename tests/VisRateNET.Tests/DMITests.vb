@@ -46,18 +46,6 @@ Public Class DMITests
         End Sub
     End Class
 
-    ''' <summary>
-    ''' Pumps the form messages until the condition holds, for at most 20 seconds.
-    ''' </summary>
-    Friend Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim until As DateTime = DateTime.Now.AddSeconds(20)
-        While Not condition() AndAlso DateTime.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-        Assert.True(condition())
-    End Sub
-
     <Fact>
     Public Sub InitializeReadsTheCalibrationSetsTheStartAndEnablesContinue()
         Using dmi As New SimulatedDMI("0.3", "30")
@@ -70,25 +58,6 @@ Public Class DMITests
             ' 1.5 miles at 0.3 feet per pulse is 26400 pulses, hex 6720.
             Assert.Contains("< :S:S0 6720|", dmi.Log)
         End Using
-    End Sub
-
-    ''' <summary>
-    ''' A timer on the form thread acts on the first shown form that matches, from inside the
-    ''' modal loop that shows it, as the rater would.
-    ''' </summary>
-    Private Shared Sub Answer(ByVal matches As Func(Of Form, Boolean), ByVal act As Action(Of Form))
-        Dim tm As New Timer()
-        tm.Interval = 50
-        AddHandler tm.Tick, Sub()
-                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                    If f.Visible AndAlso matches(f) Then
-                                        tm.Dispose()
-                                        act(f)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
     End Sub
 
     <Fact>
@@ -124,7 +93,7 @@ Public Class DMITests
                 WaitFor(Function() rate.RoadInfo.SegBMP = If(reversed, 0.09D, 0.01D))
                 ' Hold by its button, and on the reversed road by the F4 shortcut.
                 If reversed Then
-                    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rate, {New KeyEventArgs(Keys.F4)})
+                    Press(rate, Keys.F4)
                 Else
                     rate.btnHold.PerformClick()
                 End If

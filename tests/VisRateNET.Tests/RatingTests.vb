@@ -19,25 +19,6 @@ Public Class RatingTests
     End Sub
 
     ''' <summary>
-    ''' The program opens its dialogs modally; a timer answers the first shown form that matches,
-    ''' as the rater would, from inside the dialog's message loop.
-    ''' </summary>
-    Private Shared Sub Answer(ByVal matches As Func(Of Form, Boolean), ByVal act As Action(Of Form))
-        Dim tm As New Timer()
-        tm.Interval = 50
-        AddHandler tm.Tick, Sub()
-                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                    If f.Visible AndAlso matches(f) Then
-                                        tm.Dispose()
-                                        act(f)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-    End Sub
-
-    ''' <summary>
     ''' File, New Road: fills frmNewRd and presses OK; returns the rating form in the new tab.
     ''' </summary>
     Private Function NewRoad(ByVal number As String, ByVal lane As Integer, ByVal rigid As Boolean) As frmRate
@@ -155,10 +136,6 @@ Public Class RatingTests
         Assert.True(stillOpen)
         Assert.Equal(Drawing.Color.Yellow, marked)
         Assert.Equal(1L, TestDatabase.Scalar("select count(*) from SurfaceCondition where RigidRatingFlag = 1 and BMP = 0 and EMP = 0.1"))
-    End Sub
-
-    Private Shared Sub Press(ByVal rate As frmRate, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rate, New Object() {New KeyEventArgs(key)})
     End Sub
 
     <Fact>

@@ -42,18 +42,6 @@ Public Class WebServiceTests
     End Function
 
     ''' <summary>
-    ''' Pumps the form messages until the condition holds, for at most 20 seconds.
-    ''' </summary>
-    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim until As DateTime = DateTime.Now.AddSeconds(20)
-        While Not condition() AndAlso DateTime.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-        Assert.True(condition())
-    End Sub
-
-    ''' <summary>
     ''' Runs a call to the service on a worker thread, as the forms do (BeginInvoke): on the form
     ''' thread Mono's client waits for the reply on the thread it blocks.
     ''' </summary>
