@@ -89,7 +89,7 @@ create table properties (
 
 insert into properties (PropID, Rater, SegmentLength, LanesRated, DistressLength, NumberCracks, AutoFill, CoreOnly, AdminID, SerialPort, UseDMI, UseVoice,
     T1Key, T2Key, T3Key, L1Key, L2Key, L3Key, A1Key, A2Key, A3Key, P1Key, P2Key, P3Key)
-values (1, '', 0.1, 0, 1, 1, 1, 0, null, '', 0, 0,
+values (1, '', 0.1, 0, 100, 1, 1, 0, null, '', 0, 0,
     49, 50, 51, 52, 53, 54, 55, 56, 57, 48, 189, 187);
 
 -- Lane codes beginning with A, C or O are rated in one direction; the others have a second one.
