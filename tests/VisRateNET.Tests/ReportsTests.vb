@@ -83,17 +83,13 @@ Public Class ReportsTests
     Public Sub ExportWritesTheReportRows()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "visrate-export-test.xml")
         IO.File.Delete(file)
-        Using f As New frmDG("R_RIGID"), t As New Timer With {.Interval = 200}
+        Using f As New frmDG("R_RIGID")
             ReportText(f)
             ' The export button opens ExportForm modally: fill in the file and press Export.
-            AddHandler t.Tick, Sub()
-                                   For Each dlg As Form In Application.OpenForms.OfType(Of ExportForm)().ToList()
-                                       t.Stop()
-                                       dlg.Controls("txtFile").Text = file
-                                       CType(dlg.Controls("btnExport"), Button).PerformClick()
-                                   Next
-                               End Sub
-            t.Start()
+            Answer(Function(dlg) TypeOf dlg Is ExportForm, Sub(dlg)
+                                                               dlg.Controls("txtFile").Text = file
+                                                               CType(dlg.Controls("btnExport"), Button).PerformClick()
+                                                           End Sub)
             Viewer(f).Toolbar.ToolStrip.Items(1).PerformClick()
         End Using
         Dim xml As String = IO.File.ReadAllText(file)

@@ -134,16 +134,12 @@ Public Class WebServiceTests
         delete.Show()
         Find(Of RadioButton)(delete, "radRoad").Checked = True
         Find(Of ComboBox)(delete, "cboRoadNumber").SelectedItem = "00101"
-        Dim answer As New Timer With {.Interval = 100, .Enabled = True}
         Dim warning As String = Nothing
-        AddHandler answer.Tick, Sub()
-                                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+        Answer(Function(f) f.Modal, Sub(box)
                                         warning = box.Text
                                         box.DialogResult = DialogResult.Yes
-                                    Next
-                                End Sub
+                                    End Sub)
         Find(Of Button)(delete, "btnOk").PerformClick()
-        answer.Dispose()
         Assert.Equal("Upload Not Finished", warning)
         Assert.Equal(DialogResult.OK, delete.DialogResult)
         Assert.Equal("3", CStr(TestDatabase.Scalar("select group_concat(RatingID) from surfacecondition")))
