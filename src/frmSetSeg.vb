@@ -228,21 +228,11 @@ Public Class frmSetSeg
                                      CType(txtSegBMP.Text, Decimal), CType(txtLen.Text, Decimal), CType(cboLane.SelectedItem, String), CType(myparent, frmRigid).RoadInfo.Rater, props, CType(myparent, frmRigid).RoadInfo.IsReversed, False, myparent.RoadInfo.UseDMI, myparent.RoadInfo.SerialPort, myparent.RoadInfo.CalibrationRatio)
                             ' Taken before the parent closes so the new form can go into the same
                             ' tab control.
-                            Dim x As TabControl = CType(myparent.ParentForm, frmMain).tcRating
+                            Dim x As frmMain = CType(myparent.ParentForm, frmMain)
                             ' Closed once this dialog is gone: Mono ignores Close on a form that a
                             ' modal dialog has disabled.
                             myparent.BeginInvoke(New MethodInvoker(AddressOf myparent.Close))
-                            Dim frm As New frmFlex(ri)
-                            ' A Form must not be top-level to be added as a child control, or
-                            ' Controls.Add throws.
-                            frm.TopLevel = False
-                            ' Caption reads "number: name BMP - EMP lanes".
-                            Dim tp As New TabPage(String.Format("{0}: {1} {2} - {3} {4}", frm.RoadInfo.RoadNumber, frm.RoadInfo.RoadName, frm.RoadInfo.RoadBMP, frm.RoadInfo.RoadEMP, frm.RoadInfo.Lanes))
-                            tp.Controls.Add(frm)
-                            x.TabPages.Add(tp)
-                            x.SelectedTab = tp
-                            frm.Dock = DockStyle.Fill
-                            frm.Show()
+                            x.AddRatingTab(New frmFlex(ri))
                             Me.DialogResult = System.Windows.Forms.DialogResult.OK
                             Close()
                         End If
@@ -254,16 +244,9 @@ Public Class frmSetSeg
                             Dim ri As New clsRoadInfo(CType(myparent, frmFlex).RoadInfo.RoadNumber, CType(myparent, frmFlex).RoadInfo.RoadName, _
                                      CType(myparent, frmFlex).RoadInfo.RoadBMP, CType(myparent, frmFlex).RoadInfo.RoadEMP, _
                                      CType(txtSegBMP.Text, Decimal), CType(txtLen.Text, Decimal), CType(cboLane.SelectedItem, String), CType(myparent, frmFlex).RoadInfo.Rater, props, CType(myparent, frmFlex).RoadInfo.IsReversed, True, myparent.RoadInfo.UseDMI, myparent.RoadInfo.SerialPort, myparent.RoadInfo.CalibrationRatio)
-                            Dim x As TabControl = CType(myparent.ParentForm, frmMain).tcRating
+                            Dim x As frmMain = CType(myparent.ParentForm, frmMain)
                             myparent.BeginInvoke(New MethodInvoker(AddressOf myparent.Close))
-                            Dim frm As New frmRigid(ri)
-                            frm.TopLevel = False
-                            Dim tp As New TabPage(String.Format("{0}: {1} {2} - {3} {4}", frm.RoadInfo.RoadNumber, frm.RoadInfo.RoadName, frm.RoadInfo.RoadBMP, frm.RoadInfo.RoadEMP, frm.RoadInfo.Lanes))
-                            tp.Controls.Add(frm)
-                            x.TabPages.Add(tp)
-                            x.SelectedTab = tp
-                            frm.Dock = DockStyle.Fill
-                            frm.Show()
+                            x.AddRatingTab(New frmRigid(ri))
                             Me.DialogResult = System.Windows.Forms.DialogResult.OK
                             Close()
                         End If
