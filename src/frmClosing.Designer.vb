@@ -15,7 +15,6 @@ Partial Class frmClosing
     Friend WithEvents cboLane As System.Windows.Forms.ComboBox
     Friend WithEvents btnYes As System.Windows.Forms.Button
     Friend WithEvents btnNo As System.Windows.Forms.Button
-    Friend WithEvents btnCancel As System.Windows.Forms.Button
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
@@ -29,7 +28,6 @@ Partial Class frmClosing
         Me.cboLane = New System.Windows.Forms.ComboBox()
         Me.btnYes = New System.Windows.Forms.Button()
         Me.btnNo = New System.Windows.Forms.Button()
-        Me.btnCancel = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'lblQuestion
@@ -57,7 +55,7 @@ Partial Class frmClosing
         '
         'btnYes
         '
-        Me.btnYes.Location = New System.Drawing.Point(95, 92)
+        Me.btnYes.Location = New System.Drawing.Point(176, 92)
         Me.btnYes.Name = "btnYes"
         Me.btnYes.Size = New System.Drawing.Size(75, 23)
         Me.btnYes.TabIndex = 3
@@ -66,32 +64,21 @@ Partial Class frmClosing
         'btnNo
         '
         Me.btnNo.DialogResult = System.Windows.Forms.DialogResult.No
-        Me.btnNo.Location = New System.Drawing.Point(176, 92)
+        Me.btnNo.Location = New System.Drawing.Point(257, 92)
         Me.btnNo.Name = "btnNo"
         Me.btnNo.Size = New System.Drawing.Size(75, 23)
         Me.btnNo.TabIndex = 4
         Me.btnNo.Text = "No"
         '
-        'btnCancel
-        '
-        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnCancel.Location = New System.Drawing.Point(257, 92)
-        Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
-        Me.btnCancel.TabIndex = 5
-        Me.btnCancel.Text = "Cancel"
-        '
         'frmClosing
         '
         Me.AcceptButton = Me.btnYes
-        Me.CancelButton = Me.btnCancel
         Me.ClientSize = New System.Drawing.Size(344, 127)
         Me.Controls.Add(Me.lblQuestion)
         Me.Controls.Add(Me.lblLane)
         Me.Controls.Add(Me.cboLane)
         Me.Controls.Add(Me.btnYes)
         Me.Controls.Add(Me.btnNo)
-        Me.Controls.Add(Me.btnCancel)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

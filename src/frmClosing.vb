@@ -1,6 +1,6 @@
 ''' <summary>
-''' Asked at the end of a road: rate the other direction (Yes, with the lanes chosen here), the
-''' road is finished (No), or stay on the current segment (Cancel).
+''' Asked at the end of a road: rate the other direction (Yes, with the lanes chosen here) or the
+''' road is finished (No).
 ''' </summary>
 Public Class frmClosing
 
@@ -28,6 +28,12 @@ Public Class frmClosing
             Exit Sub
         End If
         Me.DialogResult = DialogResult.Yes
+    End Sub
+
+    ' No close box: only Yes and No are answers. It is taken away here rather than in the designer
+    ' because Mono, creating the window of a form without one, makes its client area a caption shorter.
+    Private Sub frmClosing_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ControlBox = False
     End Sub
 
 End Class

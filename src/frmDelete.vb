@@ -61,12 +61,14 @@ Public Class frmDelete
         ' Run appropriate SQL command to delete Rating information.
         Dim update As New System.Data.OleDb.OleDbCommand
         update.Connection = _props.Connect()
-        ' Leaving DialogResult at None keeps the dialog open, for example when no road is
-        ' selected.
+        ' Leaving the result at None keeps the dialog open, for example when no road is
+        ' selected. It is set on the form once, at the end: Mono closes a modal form as soon as
+        ' its DialogResult is set.
+        Dim result As DialogResult = Windows.Forms.DialogResult.None
         If radAll.Checked = True Then
             ' Delete all rated road segments.
             update.CommandText = "delete from surfacecondition"
-            DialogResult = Windows.Forms.DialogResult.OK
+            result = Windows.Forms.DialogResult.OK
         ElseIf radRoad.Checked Then
             ' Delete rated road segments for specified road.
             If cboRoadNumber.SelectedIndex <> -1 Then
@@ -76,36 +78,36 @@ Public Class frmDelete
                 update.CommandText = "delete from surfacecondition where roadnumber = ?"
                 ' The list items are zero-padded in Load, so Val turns "00042" back into 42.
                 update.Parameters.AddWithValue("@roadnumber", Val(cboRoadNumber.Text))
-                DialogResult = Windows.Forms.DialogResult.OK
+                result = Windows.Forms.DialogResult.OK
             Else
                 SetControlValid(cboRoadNumber, False, "Select Road Number before continuing.")
             End If
         End If
 
         ' Are we ready to run the query?
-        If DialogResult = Windows.Forms.DialogResult.OK Then
+        If result = Windows.Forms.DialogResult.OK Then
 
             ' Is there a pending upload?
             If UploadData.GetUploadKey() Is Nothing Then
                 ' No, verify the request to delete.
-                DialogResult = MessageBox.Show("Are you sure you want to delete?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                result = MessageBox.Show("Are you sure you want to delete?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Else
                 ' Yes, warn before deleting data that hasn't been uploaded.
-                DialogResult = MessageBox.Show("The Upload to Mobiltiy process has not been completed!  Only continue to delete if you are certain that ratings being deleted should not be uploaded to Mobility!  Do you want to continue?", _
+                result = MessageBox.Show("The Upload to Mobiltiy process has not been completed!  Only continue to delete if you are certain that ratings being deleted should not be uploaded to Mobility!  Do you want to continue?", _
                                                "Upload Not Finished", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             End If
 
             ' What was the response to the verification message?
-            If DialogResult = DialogResult.Yes Then
+            If result = DialogResult.Yes Then
                 ' Yes, set result flag for calling form.
-                DialogResult = DialogResult.OK
+                result = DialogResult.OK
             Else
                 ' No, reset result flag.
-                DialogResult = DialogResult.None
+                result = DialogResult.None
             End If
 
             ' Check dialog result flag again.
-            If DialogResult = DialogResult.OK Then
+            If result = DialogResult.OK Then
                 ' A Yes was turned into OK above so the caller sees OK. A No left None, which
                 ' keeps the dialog open.
                 Try
@@ -147,6 +149,7 @@ Public Class frmDelete
 
         ' Reset cursor.
         Cursor = System.Windows.Forms.Cursors.Default
+        DialogResult = result
     End Sub
 
     Private Sub frmDelete_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
