@@ -257,6 +257,9 @@ Public Class CommManager
             comPort.StopBits = CType([Enum].Parse(GetType(System.IO.Ports.StopBits), _stopBits), System.IO.Ports.StopBits)
             comPort.Parity = CType([Enum].Parse(GetType(System.IO.Ports.Parity), _parity), System.IO.Ports.Parity)
             comPort.PortName = _portName
+            'ClosePort removed the receive handler: attach it again, once
+            RemoveHandler comPort.DataReceived, AddressOf comPort_DataReceived
+            AddHandler comPort.DataReceived, AddressOf comPort_DataReceived
 
             'now open things
             comPort.Open()
@@ -292,7 +295,7 @@ Public Class CommManager
     Private Sub BufferCommand(ByVal text As String)
         _recievedCommand += text
         Dim command As String
-        While _recievedCommand.Contains("|") OrElse _recievedCommand.IndexOf("|") + 2 > _recievedCommand.Length + 1
+        While _recievedCommand.Contains("|") AndAlso _recievedCommand.IndexOf("|") + 2 < _recievedCommand.Length
             command = _recievedCommand.Substring(0, _recievedCommand.IndexOf("|") + 3)
             commandProcessed = True
             _recievedCommand = _recievedCommand.Substring(command.Length)
@@ -300,8 +303,12 @@ Public Class CommManager
         End While
     End Sub
     Dim commandProcessed As Boolean = True
+    Private ReadOnly receiveLock As New Object
     'response to the DataReceived event
     Private Sub comPort_DataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs)
+        'the port's thread waits its turn; WriteData's own call (sender Nothing) gives way while a
+        'reply is being read, so the command buffer is changed by one thread at a time
+        If Not Monitor.TryEnter(receiveLock, If(sender Is Nothing, 0, Timeout.Infinite)) Then Exit Sub
         Try
 
             Select Case CurrentTransmissionType
@@ -318,6 +325,7 @@ Public Class CommManager
                     comPort.Read(comBuffer, 0, bytes)
                     Type = MessageType.Incoming
                     Message = ByteToHex(comBuffer) & Environment.NewLine
+                    RaiseEvent IncomingMessage(Message)
                 Case Else
 
                     Dim str As String = comPort.ReadExisting()
@@ -327,7 +335,8 @@ Public Class CommManager
 
         Catch ex As Exception
             RaiseEvent IncomingMessage("")
-
+        Finally
+            Monitor.Exit(receiveLock)
         End Try
     End Sub
     Public Shared Sub SetParityValues(ByVal obj As Object)
@@ -472,8 +481,8 @@ Public Class Crypto
             ' Error occurred during decryption.  Note that an error will occur if the Decryption key is incorrect.
         End Try
 
-        'Remove unused null bytes found at end of string before returning result.
-        Return (Split(System.Text.Encoding.ASCII.GetString(bytTemp), Chr(32))(0))
+        'Remove unused null bytes and the space added by the encryption found at end of string before returning result.
+        Return System.Text.Encoding.ASCII.GetString(bytTemp).TrimEnd(Chr(0), Chr(32))
     End Function
 
 End Class

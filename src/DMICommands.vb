@@ -75,7 +75,7 @@ Public Class DMICommands
         Return String.Format("{0}|{1}", message, HexCheckSum(message))
     End Function
 
-    Public Shared Function SetDisplay(ByVal opt() As DMICommands.ModeOptions) As String
+    Public Shared Function SetDisplay(ByVal opt() As DMICommands.DisplayOptions) As String
         Dim message As String = ""
         Dim m As Byte = 0
         For Each o As DisplayOptions In opt
@@ -126,11 +126,11 @@ Public Class DMICommands
 
         Select Case unit
             Case Units.Feet
-                Dim ft_pulses As Integer = Convert.ToInt32(Math.Round(value))
+                value = Convert.ToInt32(Math.Round(value))
             Case Units.Kilometers
-                Dim km_pulses As Integer = Math.Round((Convert.ToDouble(value) * 3280.8399))
+                value = Math.Round((Convert.ToDouble(value) * 3280.8399))
             Case Units.Miles
-                Dim mi_pulses As Integer = Math.Round(value * 5280)
+                value = Math.Round(value * 5280)
             Case Else
                 Throw New ArgumentException(String.Format("Invalid Unit (Unit={0})", unit), "unit")
         End Select
@@ -175,7 +175,7 @@ Public Class DMICommands
         SelfTest = &H2
         Remote = &H4
         CountDown = &H8
-        WdsOut = 10
+        WdsOut = &H10
     End Enum
 
     Public Enum DisplayOptions As Integer
@@ -187,8 +187,8 @@ Public Class DMICommands
         ''' IntStrt is &amp;H14, which is 20.
         ''' </summary>
         IntStrt = &H10 + &H4
-        RMTPDI = 40
-        RMTMemory = 80
+        RMTPDI = &H40
+        RMTMemory = &H80
     End Enum
 
     ''' <summary>

@@ -75,7 +75,7 @@ Module DMI_Commands
         Return String.Format("{0}|{1}", message, HexCheckSum(message))
     End Function
 
-    Public Function SetDisplay(ByVal opt() As DMI_Commands.ModeOptions) As String
+    Public Function SetDisplay(ByVal opt() As DMI_Commands.DisplayOptions) As String
         Dim message As String = ""
         Dim m As Byte = 0
         For Each o As DisplayOptions In opt
@@ -240,7 +240,7 @@ Module DMI_Commands
         SelfTest = &H2
         Remote = &H4
         CountDown = &H8
-        WdsOut = 10
+        WdsOut = &H10
     End Enum
 
     Public Enum DisplayOptions As Integer
@@ -249,8 +249,8 @@ Module DMI_Commands
         HoldSpeed = &H4
         HoldInt = &H8
         IntStrt = &H10 + &H4
-        RMTPDI = 40
-        RMTMemory = 80
+        RMTPDI = &H40
+        RMTMemory = &H80
     End Enum
 
     Public Enum Units As Integer

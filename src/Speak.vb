@@ -237,11 +237,14 @@ Public Class Speak
             If Listen Then ToggleRecognizerOnOff(True)
             Exit Sub
         End If
-        ' Confidence must be strictly above 0.85, so a result at exactly 0.85 is dropped.
+        ' Confidence must be strictly above 0.85, so a result at exactly 0.85 is dropped, and
+        ' listening goes on.
         If e.Result.Confidence <= 0.85 Then
+            If Listen Then ToggleRecognizerOnOff(True)
             Exit Sub
         End If
         If e.Result.Grammar Is Nothing Then
+            If Listen Then ToggleRecognizerOnOff(True)
             Exit Sub
         End If
         Dim Grammar As String = e.Result.Grammar.Name
@@ -367,8 +370,8 @@ Public Class Speak
                         Throw New ArgumentException("Invalid misc command phrase detected.", String.Format("Phrase={0}", e.Result.Text))
                 End Select
         End Select
-        ' The recognizer only restarts when Listen is still True. The other early exits above skip
-        ' this restart.
+        ' The recognizer only restarts when Listen is still True. A cancelled or failed recognition
+        ' above skips this restart.
         If Listen Then
             ToggleRecognizerOnOff(True)
         End If
@@ -417,6 +420,8 @@ Public Class Speak
                 If recognizer.AudioState <> AudioState.Stopped Then
                     recognizer.RecognizeAsyncStop()
                 End If
+                recognizer.Dispose()
+                synth.Dispose()
             End If
 
         End If

@@ -13,6 +13,11 @@ Public Class DMICommandsTests
         ' Mode options are added: Remote + Hold is 5, CountDown + Remote + Hold is D.
         Assert.Equal(":S:M5|49", DMI_Commands.SetMode(New DMI_Commands.ModeOptions() {DMI_Commands.ModeOptions.Remote, DMI_Commands.ModeOptions.Hold}))
         Assert.Equal(":S:MD|58", DMI_Commands.SetMode(New DMI_Commands.ModeOptions() {DMI_Commands.ModeOptions.CountDown, DMI_Commands.ModeOptions.Remote, DMI_Commands.ModeOptions.Hold}))
+        ' Each option is one bit: WdsOut is 10 hex, the remote display options 40 and 80 hex.
+        Assert.Equal(":S:M10|" & DMI_Commands.HexCheckSum(":S:M10"), DMI_Commands.SetMode(New DMI_Commands.ModeOptions() {DMI_Commands.ModeOptions.WdsOut}))
+        Assert.Equal(":S:M10|" & DMICommands.HexCheckSum(":S:M10"), DMICommands.SetMode(New DMICommands.ModeOptions() {DMICommands.ModeOptions.WdsOut}))
+        Assert.Equal(":S:DC0|" & DMI_Commands.HexCheckSum(":S:DC0"), DMI_Commands.SetDisplay(New DMI_Commands.DisplayOptions() {DMI_Commands.DisplayOptions.RMTPDI, DMI_Commands.DisplayOptions.RMTMemory}))
+        Assert.Equal(":S:DC0|" & DMICommands.HexCheckSum(":S:DC0"), DMICommands.SetDisplay(New DMICommands.DisplayOptions() {DMICommands.DisplayOptions.RMTPDI, DMICommands.DisplayOptions.RMTMemory}))
         ' The class sends the whole count in one hex number; a sum of 256 gives one digit.
         Assert.Equal(":S:S0 11170|64", DMICommands.SetDistance(70000))
         Assert.Equal("0", DMICommands.HexCheckSum(":S:9"))
@@ -38,6 +43,8 @@ Public Class DMICommandsTests
         ' The class rounds halves to the even pulse.
         Assert.Equal(2, DMICommands.ConvertToPulses(1D, 2.5D, DMICommands.Units.Feet))
         Assert.Equal(4, DMICommands.ConvertToPulses(1D, 3.5D, DMICommands.Units.Feet))
+        ' The class converts miles to feet first too.
+        Assert.Equal(17600, DMICommands.ConvertToPulses(0.3D, 1D, DMICommands.Units.Miles))
     End Sub
 
     <Fact>
