@@ -97,7 +97,7 @@ Public Class DistressExtentBase
                     If LowValue.ToString.Length > 0 Then
                         ' Undo pops this entry and replays the earlier ones, which restores
                         ' the extent set before the reset.
-                        _extentChanges.Push(New ExtentChangedInfo(Extent.LOC, Severity.Low))
+                        _extentChanges.Push(New ExtentChangedInfo(Nothing, Severity.Low))
                     End If
                 End If
                 LowValue = Nothing
@@ -105,7 +105,7 @@ Public Class DistressExtentBase
             Case Severity.Medium
                 If (MediumValue IsNot Nothing) Then
                     If MediumValue.ToString.Length > 0 Then
-                        _extentChanges.Push(New ExtentChangedInfo(Extent.LOC, Severity.Medium))
+                        _extentChanges.Push(New ExtentChangedInfo(Nothing, Severity.Medium))
                     End If
                 End If
                 MediumValue = Nothing
@@ -113,7 +113,7 @@ Public Class DistressExtentBase
             Case Severity.Hi
                 If (HighValue IsNot Nothing) Then
                     If HighValue.ToString.Length > 0 Then
-                        _extentChanges.Push(New ExtentChangedInfo(Extent.LOC, Severity.Hi))
+                        _extentChanges.Push(New ExtentChangedInfo(Nothing, Severity.Hi))
                     End If
                 End If
                 HighValue = Nothing
@@ -126,15 +126,15 @@ Public Class DistressExtentBase
         LowValue = Nothing
         MediumValue = Nothing
         HighValue = Nothing
-        ' The history is discarded, so ResetAll cannot be undone. An Undo right after it pops
-        ' an empty stack.
+        ' The history is discarded, so ResetAll cannot be undone. An Undo right after it does
+        ' nothing.
         _extentChanges = Nothing
         _extentChanges = New Stack(Of ExtentChangedInfo)
 
     End Sub
 
     Private Class ExtentChangedInfo
-        Private _value As Extent
+        Private _value As Object
         Private _severity As Severity
 
         Public ReadOnly Property Severity() As Severity
@@ -143,20 +143,21 @@ Public Class DistressExtentBase
             End Get
         End Property
 
-        Public ReadOnly Property Value() As Extent
+        Public ReadOnly Property Value() As Object
             Get
                 Return (_value)
             End Get
         End Property
 
-        Public Sub New(ByVal value As Extent, ByVal sev As Severity)
+        Public Sub New(ByVal value As Object, ByVal sev As Severity)
             _value = value
             _severity = sev
         End Sub
     End Class
 
     Public Overrides Sub Undo()
-        ' Stack.Pop throws InvalidOperationException when there is no history.
+        ' With no history there is nothing to undo.
+        If _extentChanges.Count = 0 Then Return
         Dim info As ExtentChangedInfo = _extentChanges.Pop()
         Select Case info.Severity
             Case Severity.Low

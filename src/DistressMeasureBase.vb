@@ -83,8 +83,9 @@ Public MustInherit Class DistressMeasureBase
     End Class
 
     Public Overrides Sub Undo()
-        ' Pop throws when the stack is empty. Unlike Reset and Increment, this raises no
+        ' Does nothing when the stack is empty. Unlike Reset and Increment, this raises no
         ' MeasureChanged.
+        If _increments.Count = 0 Then Return
         Dim info As IncrementInfo = _increments.Pop()
         Select Case info.Severity
             Case Severity.Low

@@ -74,9 +74,10 @@ Public Class Wear
 
         Dim sev As Severity
 
-        ' Takes the most recently pushed severity. Stack.Pop throws InvalidOperationException once
-        ' nothing is left.
-        sev = _extentChanges.Pop()
+        ' Drops the most recently pushed severity and goes back to the one before it. The starting
+        ' Low stays at the bottom, so once only it is left Undo keeps Low.
+        If _extentChanges.Count > 1 Then _extentChanges.Pop()
+        sev = _extentChanges.Peek()
 
         Me.LowValue = sev
 

@@ -214,6 +214,26 @@ Public Class RatingTests
         Assert.Equal("", r.ToString(DistressBase.Severity.Low))
         r.Undo()
         Assert.Equal("WHL", r.ToString(DistressBase.Severity.Low))
+        ' A reset replayed by a later Undo leaves the severity unset, not LOC.
+        r.Reset(DistressBase.Severity.Low)
+        r.LowExtent = DistressExtentBase.Extent.LAN
+        r.Undo()
+        Assert.Equal("", r.ToString(DistressBase.Severity.Low))
+        ' With no history Undo changes nothing.
+        Dim fresh As New Raveling()
+        fresh.Undo()
+        Assert.Equal("", fresh.ToString(DistressBase.Severity.Low))
+        Dim none As New Alligator()
+        none.Undo()
+        Assert.Equal(0, none.Measure(DistressBase.Severity.Low))
+
+        ' Wear goes back to the severity before the last one and stays at its starting Low.
+        Dim w As New Wear()
+        w.SetWearSeverity(DistressBase.Severity.Medium)
+        w.Undo()
+        Assert.Equal("LOW", w.ToString())
+        w.Undo()
+        Assert.Equal("LOW", w.ToString())
     End Sub
 
     <Fact>
