@@ -121,7 +121,7 @@ Public Class FlexibleSegemtDistresses
                 CDV += 0.445 * Math.Pow(Me.Alligator.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Medium), 1.15)
                 CDV += 0.13 * Math.Pow(Me.Alligator.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Low), 1.35)
 
-                CDV += Me.Patching.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Hi)
+                CDV += 0.75 * Me.Patching.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Hi)
                 CDV += 0.445 * Math.Pow(0.75 * Me.Patching.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Medium), 1.15)
                 CDV += 0.13 * Math.Pow(0.75 * Me.Patching.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Low), 1.35)
 

@@ -245,6 +245,10 @@ Public Class RatingTests
         Assert.Equal(60, d.PSC)
         d.Alligator.Increment(5280, 10560, DistressBase.Severity.Hi)
         Assert.Equal(0, d.PSC)
+        ' 10% high patching counts at its 0.75 weight: ADV 15.8 x 7.5^0.5 = 43.
+        Dim p As New FlexibleSegemtDistresses(road)
+        p.Patching.Increment(5280, 1056, DistressBase.Severity.Hi)
+        Assert.Equal(57, p.PSC)
     End Sub
 
     <Fact>
