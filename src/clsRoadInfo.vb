@@ -181,6 +181,8 @@ Public Class clsRoadInfo
         _roadEMP = bmp
         _segBMP = RoadBMP
         _lanes = NewLanes
+        _adjustedSegLength = 0
+        RaiseEvent SegmentLengthChanged()
     End Sub
 
 End Class

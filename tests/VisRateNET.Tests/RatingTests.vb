@@ -257,6 +257,12 @@ Public Class RatingTests
         road.StepNextBMP()
         road.StepNextBMP()
         Assert.Equal({0.2D, 0.05D, 0.25D}, {road.SegBMP, road.SegLength, road.SegEMP})
+        ' Reversed, the first segment is a whole one again, and the rating form hears of it.
+        Dim changed As Boolean
+        AddHandler road.SegmentLengthChanged, Sub() changed = True
+        road.ReverseRoad("SB - Southbound")
+        Assert.Equal({0.25D, 0.1D, 0.15D}, {road.SegBMP, road.SegLength, road.SegEMP})
+        Assert.True(changed)
         Dim back As New clsRoadInfo(42, "Main St", 0.25D, 0D, 0.25D, 0.1D, "SB - Southbound", "AB", New clsApplicationProperties(), True)
         back.StepNextBMP()
         back.StepNextBMP()
