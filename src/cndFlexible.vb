@@ -102,16 +102,19 @@ Public Class cndFlexible
                 "round((round((([EMP]-[BMP]) * 5280 * 2) * ([a1]/100)) + round((([EMP]-[BMP]) * 5280 * 2) * ([a2]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([a3]/100)) + round((([EMP]-[BMP]) * 5280) * ([l1]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280) * ([l2]/100)) + round((([EMP]-[BMP]) * 5280) * ([l3]/100)) + " & _
+                "round((([EMP]-[BMP]) * 5280) * ([t1]/100)) + round((([EMP]-[BMP]) * 5280) * ([t2]/100)) + round((([EMP]-[BMP]) * 5280) * ([t3]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([p1]/100)) + round((([EMP]-[BMP]) * 5280 * 2) * ([p2]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([p3]/100))) * (cs1/100)) as cs1," & _
                 "round((round((([EMP]-[BMP]) * 5280 * 2) * ([a1]/100)) + round((([EMP]-[BMP]) * 5280 * 2) * ([a2]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([a3]/100)) + round((([EMP]-[BMP]) * 5280) * ([l1]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280) * ([l2]/100)) + round((([EMP]-[BMP]) * 5280) * ([l3]/100)) + " & _
+                "round((([EMP]-[BMP]) * 5280) * ([t1]/100)) + round((([EMP]-[BMP]) * 5280) * ([t2]/100)) + round((([EMP]-[BMP]) * 5280) * ([t3]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([p1]/100)) + round((([EMP]-[BMP]) * 5280 * 2) * ([p2]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([p3]/100))) * (cs2/100)) as cs2," & _
                 "round((round((([EMP]-[BMP]) * 5280 * 2) * ([a1]/100)) + round((([EMP]-[BMP]) * 5280 * 2) * ([a2]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([a3]/100)) + round((([EMP]-[BMP]) * 5280) * ([l1]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280) * ([l2]/100)) + round((([EMP]-[BMP]) * 5280) * ([l3]/100)) + " & _
+                "round((([EMP]-[BMP]) * 5280) * ([t1]/100)) + round((([EMP]-[BMP]) * 5280) * ([t2]/100)) + round((([EMP]-[BMP]) * 5280) * ([t3]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([p1]/100)) + round((([EMP]-[BMP]) * 5280 * 2) * ([p2]/100)) + " & _
                 "round((([EMP]-[BMP]) * 5280 * 2) * ([p3]/100))) * (cs3/100)) as cs3," & _
                 "f1,f2,f3,rv1,rv2,rv3 from surfacecondition where rigidratingflag=false order by roadnumber,bmp,emp,lane"

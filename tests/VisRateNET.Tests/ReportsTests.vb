@@ -60,10 +60,13 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub FlexibleConditionInFeetShowsOneLinePerDistressType()
+        TestDatabase.Execute("update surfacecondition set a3 = 0, l1 = 0, l2 = 0, l3 = 0, t1 = 10, t2 = 0, t3 = 0, p1 = 0, p2 = 0, p3 = 0, cs1 = 50 where RatingID = 1")
         Using f As New cndFlexible(False)
             Dim report As String = ReportText(f)
             Assert.Contains("Distresses displayed in rounded feet collected", report)
             Assert.Equal({"Alligator", "528"}, LineWith(report, "Alligator"))
+            ' Crack seal is a share of all the cracking, 528 feet of alligator and 264 of transverse.
+            Assert.Equal({"Crack", "Seal", "396"}, LineWith(report, "Crack Seal"))
             Assert.Equal({"Edge", "Condition"}, LineWith(report, "Edge Condition"))
         End Using
     End Sub
