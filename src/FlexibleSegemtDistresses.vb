@@ -142,7 +142,7 @@ Public Class FlexibleSegemtDistresses
             Catch ex As Exception
                 ' Any failure, including RoadInfo never being set, reaches callers as an
                 ' InvalidOperationException that carries the original message.
-                Throw New InvalidOperationException("Error Calculating PSC: " & ex.Message, ex.InnerException)
+                Throw New InvalidOperationException("Error Calculating PSC: " & ex.Message, ex)
             End Try
         End Get
     End Property

@@ -185,7 +185,7 @@ Public Class RigidSegmentDistresses
                 ' Any failure here, such as missing road info, reaches callers as
                 ' InvalidOperationException. Since MeasureChanged reads PSC, an Increment on a
                 ' subscribed distress can throw it too.
-                Throw New InvalidOperationException("Error Calculating PSC: " + ex.Message, ex.InnerException)
+                Throw New InvalidOperationException("Error Calculating PSC: " + ex.Message, ex)
             End Try
 
 

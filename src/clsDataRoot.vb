@@ -161,6 +161,8 @@ Public MustInherit Class clsDataRoot
             MsgBox(ex.Message)
             Throw ex
         Finally
+            If Not dr Is Nothing Then dr.Close()
+            If Not cmd Is Nothing Then cmd.Connection.Close()
             dt = Nothing
             cmd = Nothing
             dr = Nothing
