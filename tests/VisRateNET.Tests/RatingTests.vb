@@ -214,6 +214,26 @@ Public Class RatingTests
         Assert.Equal("", r.ToString(DistressBase.Severity.Low))
         r.Undo()
         Assert.Equal("WHL", r.ToString(DistressBase.Severity.Low))
+        ' A reset replayed by a later Undo leaves the severity unset, not LOC.
+        r.Reset(DistressBase.Severity.Low)
+        r.LowExtent = DistressExtentBase.Extent.LAN
+        r.Undo()
+        Assert.Equal("", r.ToString(DistressBase.Severity.Low))
+        ' With no history Undo changes nothing.
+        Dim fresh As New Raveling()
+        fresh.Undo()
+        Assert.Equal("", fresh.ToString(DistressBase.Severity.Low))
+        Dim none As New Alligator()
+        none.Undo()
+        Assert.Equal(0, none.Measure(DistressBase.Severity.Low))
+
+        ' Wear goes back to the severity before the last one and stays at its starting Low.
+        Dim w As New Wear()
+        w.SetWearSeverity(DistressBase.Severity.Medium)
+        w.Undo()
+        Assert.Equal("LOW", w.ToString())
+        w.Undo()
+        Assert.Equal("LOW", w.ToString())
     End Sub
 
     <Fact>
@@ -225,6 +245,10 @@ Public Class RatingTests
         Assert.Equal(60, d.PSC)
         d.Alligator.Increment(5280, 10560, DistressBase.Severity.Hi)
         Assert.Equal(0, d.PSC)
+        ' 10% high patching counts at its 0.75 weight: ADV 15.8 x 7.5^0.5 = 43.
+        Dim p As New FlexibleSegemtDistresses(road)
+        p.Patching.Increment(5280, 1056, DistressBase.Severity.Hi)
+        Assert.Equal(57, p.PSC)
     End Sub
 
     <Fact>
@@ -233,6 +257,12 @@ Public Class RatingTests
         road.StepNextBMP()
         road.StepNextBMP()
         Assert.Equal({0.2D, 0.05D, 0.25D}, {road.SegBMP, road.SegLength, road.SegEMP})
+        ' Reversed, the first segment is a whole one again, and the rating form hears of it.
+        Dim changed As Boolean
+        AddHandler road.SegmentLengthChanged, Sub() changed = True
+        road.ReverseRoad("SB - Southbound")
+        Assert.Equal({0.25D, 0.1D, 0.15D}, {road.SegBMP, road.SegLength, road.SegEMP})
+        Assert.True(changed)
         Dim back As New clsRoadInfo(42, "Main St", 0.25D, 0D, 0.25D, 0.1D, "SB - Southbound", "AB", New clsApplicationProperties(), True)
         back.StepNextBMP()
         back.StepNextBMP()
