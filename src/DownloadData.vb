@@ -43,14 +43,15 @@ Public Class DownloadData
 
             oledb_cmd.CommandType = CommandType.Text
 
-            ' Each delete has its own handler. A failed delete only shows a message, and the
-            ' download carries on, inserting on top of the old rows. Finally closes the shared
-            ' connection so the next Open can succeed.
+            ' Each delete has its own handler. A failed delete shows a message and ends the
+            ' download with False, so nothing is inserted on top of the old rows. Finally closes the
+            ' shared connection so the next Open can succeed.
             Try
                 oledb_cmd.Connection.Open()
                 oledb_cmd.ExecuteNonQuery()
             Catch delExcp As Exception
                 MessageBox.Show("Error deleting roads")
+                Return False
             Finally
                 oledb_cmd.Connection.Close()
             End Try
@@ -62,6 +63,7 @@ Public Class DownloadData
                 oledb_cmd.ExecuteNonQuery()
             Catch delExcp As Exception
                 MessageBox.Show("Error deleting last PSCs")
+                Return False
             Finally
                 oledb_cmd.Connection.Close()
             End Try
@@ -73,6 +75,7 @@ Public Class DownloadData
                 oledb_cmd.ExecuteNonQuery()
             Catch delExcp As Exception
                 MessageBox.Show("Error deleting reference points.")
+                Return False
             Finally
                 oledb_cmd.Connection.Close()
             End Try
@@ -176,6 +179,7 @@ Public Class DownloadData
             Next
 
             da.Update(dt_referencePoints)
+            Return True
 
         Catch ex As System.ServiceModel.CommunicationException
             MessageBox.Show("Error Communicating with Server")
@@ -184,7 +188,8 @@ Public Class DownloadData
         Catch ex As Exception
             MessageBox.Show("An unknown error has occured while communicating with server." & vbCrLf & "Full Error: " & vbCrLf & ex.ToString)
         Finally
-            client.Close()
+            ' A channel faulted by a failed call cannot be closed, only aborted.
+            If client.State = CommunicationState.Faulted Then client.Abort() Else client.Close()
         End Try
     End Function
 
@@ -207,7 +212,8 @@ Public Class DownloadData
         Catch ex As Exception
             MessageBox.Show(String.Format("Error Message: {0}" & vbCrLf & vbCrLf & "Inner Exception:{1}", ex.Message, ex.InnerException), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            client.Close()
+            ' A channel faulted by a failed call cannot be closed, only aborted.
+            If client.State = CommunicationState.Faulted Then client.Abort() Else client.Close()
         End Try
         Return res
     End Function
@@ -230,7 +236,8 @@ Public Class DownloadData
         Catch ex As Exception
             MessageBox.Show(String.Format("An error occurred retrieving the download filters. {0}", ex), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            client.Close()
+            ' A channel faulted by a failed call cannot be closed, only aborted.
+            If client.State = CommunicationState.Faulted Then client.Abort() Else client.Close()
         End Try
         Return ds
     End Function

@@ -17,7 +17,7 @@ Public Class UploadData
     ''' <summary>
     ''' Sends every rating whose synchFinished is False in batches, then writes each rating's
     ''' outcome back to the local database. Exceptions are reported in a message box and are not
-    ''' rethrown.
+    ''' rethrown. Returns True once every outcome is written, False when a handler caught a failure.
     ''' </summary>
     Public Shared Function UploadSurfaceConditions(ByVal adminID As Integer, ByVal userID As String, ByVal password As String) As Boolean
         Dim cpWebAddress As System.ServiceModel.EndpointAddress
@@ -144,10 +144,9 @@ Public Class UploadData
                 End If
                 'look up lane type id by lane code
                 For Each laneRow As DataRow In lt.Rows
-                    ' Matches on the first two characters of the stored lane. A lane shorter than
-                    ' two characters, or null, throws here and ends the upload. When nothing
-                    ' matches, the lane text is kept.
-                    If laneRow("LaneCode") = dr("lane").ToString.Substring(0, 2) Then
+                    ' Matches on the first two characters of the stored lane; a shorter or null lane
+                    ' is compared whole. When nothing matches, the lane text is kept.
+                    If laneRow("LaneCode") = Left(dr("lane").ToString, 2) Then
                         dr("lane") = laneRow("LaneTypeID")
                         Exit For
                     End If
@@ -227,7 +226,7 @@ Public Class UploadData
                     End If
                 Next
 NoError:
-                RaiseEvent RecordsProcessed(prevPage - 1, dt.Rows.Count)
+                RaiseEvent RecordsProcessed(Math.Min(prevPage, dt.Rows.Count), dt.Rows.Count)
             End While
             ' The log rows are in the Added state. Accepting them and then marking them Modified
             ' makes the adapter run the UPDATE below for each row rather than needing an
@@ -252,6 +251,7 @@ NoError:
             daUpdate.UpdateCommand = oleUpdate
             ' The adapter opens and closes its own connection for the update.
             daUpdate.Update(processedLog)
+            Return True
 
         Catch ex As System.ServiceModel.CommunicationException
             MessageBox.Show("Error Communicating with Server")
@@ -260,7 +260,8 @@ NoError:
         Catch ex As Exception
             MessageBox.Show("Error")
         Finally
-            cp.Close()
+            ' A channel faulted by a failed call cannot be closed, only aborted.
+            If cp.State = CommunicationState.Faulted Then cp.Abort() Else cp.Close()
         End Try
     End Function
     ''' <summary>

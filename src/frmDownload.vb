@@ -6,6 +6,7 @@ Public Class frmDownload
     Private _appProperties As clsApplicationProperties
     Private currentStage As Stage = Stage.Validation
     Private _userValid As Boolean = False
+    Private _downloaded As Boolean = False
 
     Public Sub New(ByVal AppProps As clsApplicationProperties)
 
@@ -19,7 +20,7 @@ Public Class frmDownload
     Private Delegate Sub DownloadValidateDelegate(ByVal id As Integer, ByVal userid As String, ByVal password As String)
     Private Delegate Sub DownloadRoadsDelegate(ByVal id As Integer, ByVal userid As String, ByVal password As String, _
                                                 ByVal groupFilter As String, ByVal distFilter As String, ByVal ffcFilter As String)
-    Private Delegate Sub EndDownloadDelegate()
+    Private Delegate Sub EndDownloadDelegate(ByVal ar As IAsyncResult)
 
     ''' <summary>
     ''' Selects what EndDownload does when a background call completes.
@@ -112,7 +113,7 @@ Public Class frmDownload
         txtUserName.Text.Length > 0 Then
             Dim d As New DownloadValidateDelegate(AddressOf ValidateUser)
             Dim cb As New AsyncCallback(AddressOf EndDownload)
-            Dim state As Object = Nothing
+            Dim state As Object = d
             ' currentStage must be set before BeginInvoke, because EndDownload reads it to decide
             ' which panel follows.
             currentStage = Stage.Validation
@@ -138,7 +139,7 @@ Public Class frmDownload
 
     Private Sub GetRoadlog(ByVal AdminId As Integer, ByVal UserID As String, ByVal Password As String, _
                         ByVal groupFilter As String, ByVal distFilter As String, ByVal ffcFilter As String)
-        DownloadData.DownloadRoadLog(AdminId, UserID, Password, groupFilter, distFilter, ffcFilter)
+        _downloaded = DownloadData.DownloadRoadLog(AdminId, UserID, Password, groupFilter, distFilter, ffcFilter)
     End Sub
 
     Private Sub ValidateUser(ByVal AdminId As Integer, ByVal UserId As String, ByVal Password As String)
@@ -148,58 +149,61 @@ Public Class frmDownload
             ' classes, in that order. If retVal is Nothing, the lists stay empty, the filter panel
             ' still opens, and every filter is sent empty.
             Dim retVal As DataSet = DownloadData.GetFilters(AdminId, UserId, Password)
-            If Not retVal Is Nothing Then
-                If retVal.Tables(0).Rows.Count > 0 Then
-                    Dim dr As DataRow = retVal.Tables(0).NewRow
-                    dr.Item("PavementRatingGroup") = "All"
-                    ' The "All" row is inserted at index 0 because the ItemCheck handlers and
-                    ' btnContinue_Click treat index 0 as "All".
-                    retVal.Tables(0).Rows.InsertAt(dr, 0)
-                    With lstRatingGroup
-                        .DataSource = retVal.Tables(0)
-                        .ValueMember = "PavementRatingGroup"
-                        .DisplayMember = "PavementRatingGroup"
-                        .SetItemChecked(0, True)
-                        ' The handler is attached only after "All" is checked, so that initial
-                        ' check does not run the exclusivity logic.
-                        AddHandler lstRatingGroup.ItemCheck, AddressOf lstRatingGroup_ItemCheck
-                    End With
+            ' This runs on a worker thread; the lists are bound on the form's thread.
+            Me.Invoke(New MethodInvoker(Sub()
+                If Not retVal Is Nothing Then
+                    If retVal.Tables(0).Rows.Count > 0 Then
+                        Dim dr As DataRow = retVal.Tables(0).NewRow
+                        dr.Item("PavementRatingGroup") = "All"
+                        ' The "All" row is inserted at index 0 because the ItemCheck handlers and
+                        ' btnContinue_Click treat index 0 as "All".
+                        retVal.Tables(0).Rows.InsertAt(dr, 0)
+                        With lstRatingGroup
+                            .DataSource = retVal.Tables(0)
+                            .ValueMember = "PavementRatingGroup"
+                            .DisplayMember = "PavementRatingGroup"
+                            .SetItemChecked(0, True)
+                            ' The handler is attached only after "All" is checked, so that initial
+                            ' check does not run the exclusivity logic.
+                            AddHandler lstRatingGroup.ItemCheck, AddressOf lstRatingGroup_ItemCheck
+                        End With
 
-                Else
-                    ' A disabled, unbound list has no checked items, so its filter is sent empty.
-                    lstRatingGroup.Enabled = False
+                    Else
+                        ' A disabled, unbound list has no checked items, so its filter is sent empty.
+                        lstRatingGroup.Enabled = False
+                    End If
+                    If retVal.Tables(1).Rows.Count > 0 Then
+                        Dim dr As DataRow = retVal.Tables(1).NewRow
+                        dr.Item("MaintenanceDistrict") = "All"
+                        retVal.Tables(1).Rows.InsertAt(dr, 0)
+                        With lstMaintDist
+                            .DataSource = retVal.Tables(1)
+                            .ValueMember = "MaintenanceDistrict"
+                            .DisplayMember = "MaintenanceDistrict"
+                            .SetItemChecked(0, True)
+                            AddHandler lstMaintDist.ItemCheck, AddressOf lstMaintDist_ItemCheck
+                        End With
+                    Else
+                        lstMaintDist.Enabled = False
+                    End If
+                    If retVal.Tables(2).Rows.Count > 0 Then
+                        Dim dr As DataRow = retVal.Tables(2).NewRow
+                        ' -1 gives the "All" row a value in the ID column used as ValueMember.
+                        dr.Item("FunctionClassTypeID") = -1
+                        dr.Item("FFC") = "All"
+                        retVal.Tables(2).Rows.InsertAt(dr, 0)
+                        With lstFFC
+                            .DataSource = retVal.Tables(2)
+                            .ValueMember = "FunctionClassTypeID"
+                            .DisplayMember = "FFC"
+                            .SetItemChecked(0, True)
+                            AddHandler lstFFC.ItemCheck, AddressOf lstFFC_ItemCheck
+                        End With
+                    Else
+                        lstFFC.Enabled = False
+                    End If
                 End If
-                If retVal.Tables(1).Rows.Count > 0 Then
-                    Dim dr As DataRow = retVal.Tables(1).NewRow
-                    dr.Item("MaintenanceDistrict") = "All"
-                    retVal.Tables(1).Rows.InsertAt(dr, 0)
-                    With lstMaintDist
-                        .DataSource = retVal.Tables(1)
-                        .ValueMember = "MaintenanceDistrict"
-                        .DisplayMember = "MaintenanceDistrict"
-                        .SetItemChecked(0, True)
-                        AddHandler lstMaintDist.ItemCheck, AddressOf lstMaintDist_ItemCheck
-                    End With
-                Else
-                    lstMaintDist.Enabled = False
-                End If
-                If retVal.Tables(2).Rows.Count > 0 Then
-                    Dim dr As DataRow = retVal.Tables(2).NewRow
-                    ' -1 gives the "All" row a value in the ID column used as ValueMember.
-                    dr.Item("FunctionClassTypeID") = -1
-                    dr.Item("FFC") = "All"
-                    retVal.Tables(2).Rows.InsertAt(dr, 0)
-                    With lstFFC
-                        .DataSource = retVal.Tables(2)
-                        .ValueMember = "FunctionClassTypeID"
-                        .DisplayMember = "FFC"
-                        .SetItemChecked(0, True)
-                        AddHandler lstFFC.ItemCheck, AddressOf lstFFC_ItemCheck
-                    End With
-                Else
-                    lstFFC.Enabled = False
-                End If
-            End If
+            End Sub))
         End If
     End Sub
 
@@ -218,9 +222,9 @@ Public Class frmDownload
     ''' This is the AsyncCallback for both background calls, so it can run on a worker thread. It
     ''' re-posts itself to the UI thread before touching controls.
     ''' </summary>
-    Private Sub EndDownload()
+    Private Sub EndDownload(ByVal ar As IAsyncResult)
         If Me.InvokeRequired Then
-            Me.BeginInvoke(New EndDownloadDelegate(AddressOf EndDownload))
+            Me.BeginInvoke(New EndDownloadDelegate(AddressOf EndDownload), ar)
             Exit Sub
         End If
 
@@ -230,6 +234,14 @@ Public Class frmDownload
         pnlFilter.Visible = False
         pnlFinished.Visible = False
         Timer1.Stop()
+        ' The state is the delegate that ran; EndInvoke rethrows what the call threw. That is shown,
+        ' and a failed validation opens no panel.
+        Try
+            ar.AsyncState.EndInvoke(ar)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If currentStage = Stage.Validation Then Exit Sub
+        End Try
         If currentStage = Stage.Validation Then
             If _userValid Then
                 pnlFilter.Dock = DockStyle.Fill
@@ -237,9 +249,12 @@ Public Class frmDownload
             Else
                 MessageBox.Show("The credentials provided were invalid.  Please verify the correct county is selected and that your user name and password is correct.", "Invalid Login", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Else
+        ElseIf _downloaded Then
             pnlFinished.Dock = DockStyle.Fill
             pnlFinished.Visible = True
+        Else
+            ' The failed download has shown its message; the filters show again for another try.
+            pnlFilter.Visible = True
         End If
     End Sub
 
@@ -321,7 +336,7 @@ Public Class frmDownload
 
         Dim d As New DownloadRoadsDelegate(AddressOf GetRoadlog)
         Dim cb As New AsyncCallback(AddressOf EndDownload)
-        Dim state As Object = Nothing
+        Dim state As Object = d
         ' Marks this run as the data download, so EndDownload shows the finished panel instead of
         ' the filter panel.
         currentStage = Stage.GetData

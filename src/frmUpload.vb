@@ -134,6 +134,12 @@ Public Class frmUpload
         AddHandler UploadData.RecordsProcessed, AddressOf UploadData_RecordsProcessed
     End Sub
 
+    'the shared event would keep a closed form alive, so its handler is removed on close.
+    Private Sub frmUpload_FormClosed(ByVal sender As Object, _
+                                     ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler UploadData.RecordsProcessed, AddressOf UploadData_RecordsProcessed
+    End Sub
+
     'user clicks on start upload button
     Private Sub btnStart_Click(ByVal sender As Object, _
                                ByVal e As System.EventArgs) Handles btnStart.Click
@@ -146,10 +152,10 @@ Public Class frmUpload
             'to perform the upload, run UploadSurfaceConditions asynchronously and 
             'show the progress bar.  EndUpload is called once the upload is complete.
             Dim UploadThread As New UploadDelegate(AddressOf UploadSurfaceConditions)
-            ' EndUpload runs on the worker thread when UploadSurfaceConditions returns. It ignores
-            ' the IAsyncResult, so MyState is never read.
+            ' EndUpload runs on the worker thread when UploadSurfaceConditions returns. MyState is
+            ' the delegate, on which EndUpload calls EndInvoke.
             Dim Cback As New AsyncCallback(AddressOf Me.EndUpload)
-            Dim MyState As Object = Nothing
+            Dim MyState As Object = UploadThread
             'show the progress bar
             BeginUpload()
             'start the upload on a separate thread.  After the upload is complete,
@@ -175,14 +181,15 @@ Public Class frmUpload
         'then the progress bar should be 100/1000 = 10% complete.
         ProgressBar1.Maximum = total
 
-        'The processed count may exceed the total; setting the progress bar value
-        'above its maximum would cause an error.  Therefore, proceed as below.
-        If processed <= total Then
+        'The processed count may exceed the maximum (the upload thread may have changed both
+        'since the line above); setting the progress bar value above its maximum would cause an
+        'error.  Therefore, proceed as below.
+        If processed <= ProgressBar1.Maximum Then
             ' ProgressBar.Value must stay within Minimum..Maximum, so it is clamped. For example,
-            ' processed = 1005 and total = 1000 sets Value to 1000.
+            ' processed = 1005 and a maximum of 1000 sets Value to 1000.
             ProgressBar1.Value = processed
         Else
-            ProgressBar1.Value = total
+            ProgressBar1.Value = ProgressBar1.Maximum
         End If
 
         'when the upload is complete, total and processed will be equal but will both be 0 at first.
@@ -205,17 +212,19 @@ Public Class frmUpload
 #Region "Upload Handles"
 
     'simple wrapper method for the upload delegate. Just calls UploadData.UploadSurfaceConditions
-    Private Sub UploadSurfaceConditions(ByVal AdminId As Integer, ByVal UserID As String, _
-                                        ByVal Password As String)
+    Private Function UploadSurfaceConditions(ByVal AdminId As Integer, ByVal UserID As String, _
+                                        ByVal Password As String) As Boolean
 
         ' This runs on a thread-pool thread started by BeginInvoke, not on the UI thread.
-        UploadData.UploadSurfaceConditions(AdminId, UserID, Password)
+        Return UploadData.UploadSurfaceConditions(AdminId, UserID, Password)
 
-    End Sub
+    End Function
 
     'center and show the progress bar and start the timer that updates it.
     Private Sub BeginUpload()
         ProgressBar1.Value = 0
+        processed = 0
+        total = 0
         Me.pnlProgress.Dock = DockStyle.Fill
         ' Centering uses the form's outer Width and Height, so the border and title bar are
         ' included. The halves are Doubles rounded to Integer when assigned.
@@ -231,13 +240,13 @@ Public Class frmUpload
     End Sub
 
     'end the upload progress bar
-    Private Sub EndUpload()
+    Private Sub EndUpload(ByVal ar As IAsyncResult)
         'the upload callback runs on a worker thread, so if this is not the UI thread,
         'call EndUpload again through BeginInvoke to get back on the UI thread.
         If Me.InvokeRequired Then
             ' The worker-thread call only queues this method on the UI thread and returns at once.
             ' Nothing below it may run off the UI thread, because it touches controls.
-            Me.BeginInvoke(New EndUploadDelegate(AddressOf EndUpload))
+            Me.BeginInvoke(New EndUploadDelegate(AddressOf EndUpload), ar)
             Exit Sub
         End If
 
@@ -245,12 +254,23 @@ Public Class frmUpload
         'to change the user interface
         pnlProgress.Visible = False
 
-        'load results into the form.
-        LoadResults()
+        'EndInvoke gives the upload's result and rethrows what the upload threw.  After a failure
+        'no results are loaded, and the page the upload started from shows again.
+        Dim uploaded As Boolean = False
+        Try
+            uploaded = DirectCast(ar.AsyncState, UploadDelegate).EndInvoke(ar)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
-        'show results
-        pnlResults.Dock = DockStyle.Fill
-        pnlResults.Visible = True
+        If uploaded Then
+            'load results into the form.
+            LoadResults()
+
+            'show results
+            pnlResults.Dock = DockStyle.Fill
+            pnlResults.Visible = True
+        End If
 
         ' The timer stops after the results panel is shown. The next BeginUpload restarts it and
         ' resets Value to 0.
@@ -428,7 +448,7 @@ Public Class frmUpload
         'this basically just performs the same code as the initial upload.
         Dim UploadThread As New UploadDelegate(AddressOf UploadSurfaceConditions)
         Dim Cback As New AsyncCallback(AddressOf Me.EndUpload)
-        Dim MyState As Object = Nothing
+        Dim MyState As Object = UploadThread
 
         BeginUpload()
         ' The retry reuses the county, user name and password still held by the controls on the
@@ -493,11 +513,12 @@ Public Class frmUpload
             cmd.CommandType = CommandType.Text
             Try
                 cmd.Connection.Open()
-                ' A failed delete is reported, but the handler still resets the upload key, shows
-                ' the completion message and closes the form.
+                ' A failed delete is reported, and the upload key, the completion message and the
+                ' close are left for another try.
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
                 MessageBox.Show("Error deleting uploaded surface conditions.")
+                Exit Sub
             Finally
                 ' The connection is closed in Finally so step 3 can open the same connection again
                 ' with the new CommandText.
@@ -508,8 +529,8 @@ Public Class frmUpload
             'Each upload session needs a unique key; the key is generated when the upload
             'process needs it, so after the upload has finished it is set to null.
             cmd.CommandText = "update properties set UploadKey=null, uploadStarted=False"
-            ' The same command and connection are reused with new SQL. This step runs even if the
-            ' delete above failed.
+            ' The same command and connection are reused with new SQL. This step runs only once the
+            ' delete above succeeded.
             Try
                 cmd.Connection.Open()
                 cmd.ExecuteNonQuery()
@@ -561,11 +582,11 @@ Public Class frmUpload
     ''' The signature must match EndUpload, because EndUpload re-invokes itself through this
     ''' delegate.
     ''' </summary>
-    Private Delegate Sub EndUploadDelegate()
+    Private Delegate Sub EndUploadDelegate(ByVal ar As IAsyncResult)
     ''' <summary>
     ''' The signature must match UploadSurfaceConditions, whose arguments are passed through
     ''' BeginInvoke.
     ''' </summary>
-    Private Delegate Sub UploadDelegate(ByVal id As Integer, ByVal userid As String, ByVal password As String)
+    Private Delegate Function UploadDelegate(ByVal id As Integer, ByVal userid As String, ByVal password As String) As Boolean
 
 End Class 'frmUpload

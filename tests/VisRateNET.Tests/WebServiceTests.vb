@@ -48,8 +48,36 @@ Public Class WebServiceTests
     Private Shared Sub OnWorker(ByVal work As Threading.ThreadStart)
         Dim worker As New Threading.Thread(work)
         worker.Start()
-        worker.Join()
+        ' Pumped, so that a message box the call shows can be answered.
+        WaitFor(Function() worker.Join(0))
     End Sub
+
+    ''' <summary>
+    ''' Points the client endpoint at a loopback port that nothing listens on, as if the service
+    ''' could not be reached, until the returned action puts it back.
+    ''' </summary>
+    Private Shared Function Unreachable() As Action
+        Dim endpoint As ServiceModel.Configuration.ChannelEndpointElement = DirectCast(Configuration.ConfigurationManager.GetSection("system.serviceModel/client"), ServiceModel.Configuration.ClientSection).Endpoints(0)
+        Dim address As Uri = endpoint.Address
+        Dim listener As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
+        listener.Start()
+        endpoint.Address = New Uri(String.Format("http://127.0.0.1:{0}/VisRateService", DirectCast(listener.LocalEndpoint, System.Net.IPEndPoint).Port))
+        listener.Stop()
+        Return Sub() endpoint.Address = address
+    End Function
+
+    ''' <summary>
+    ''' Answers the next message box, from whichever thread shows it, with OK and keeps its text
+    ''' (Mono's message box draws its text from a field of its own).
+    ''' </summary>
+    Private Shared Function AnswerMessage() As Func(Of String)
+        Dim text As String = Nothing
+        Answer(Function(f) f.Modal, Sub(box)
+                                        text = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                                        box.DialogResult = DialogResult.OK
+                                    End Sub)
+        Return Function() text
+    End Function
 
     Private Shared Function Count(ByVal sql As String, ByVal ParamArray values() As Object) As Long
         Return CLng(TestDatabase.Scalar(sql, values))
@@ -70,7 +98,18 @@ Public Class WebServiceTests
 
     <Fact>
     Public Sub DownloadFillsTheLocalTablesWithAllRoadsOrADistrictsRoads()
-        OnWorker(Sub() DownloadData.DownloadRoadLog(1034, "rater", "secret", "", "", ""))
+        Dim downloaded As Boolean
+        OnWorker(Sub() downloaded = DownloadData.DownloadRoadLog(1034, "rater", "secret", "", "", ""))
+        Assert.True(downloaded)
+        Assert.Equal(5L, Count("select count(*) from roads"))
+
+        ' Unreachable, the download says so, returns False and leaves the tables as they were.
+        Dim restore As Action = Unreachable()
+        Dim message As Func(Of String) = AnswerMessage()
+        OnWorker(Sub() downloaded = DownloadData.DownloadRoadLog(1034, "rater", "secret", "", "", ""))
+        restore()
+        Assert.False(downloaded)
+        Assert.Equal("Error Communicating with Server", message())
         Assert.Equal(5L, Count("select count(*) from roads"))
         Assert.Equal(5L, Count("select count(*) from lastpsc"))
         Assert.Equal(9L, Count("select count(*) from referencepoints"))
@@ -86,6 +125,18 @@ Public Class WebServiceTests
         Dim districts As CheckedListBox = Find(Of CheckedListBox)(download, "lstMaintDist")
         Assert.Equal("All", districts.GetItemText(districts.Items(0)))
         districts.SetItemChecked(2, True)
+
+        ' A download that cannot reach the service shows the filters again, not the finished panel.
+        restore = Unreachable()
+        message = AnswerMessage()
+        Find(Of Button)(download, "btnContinue").PerformClick()
+        WaitFor(Function() Not Find(Of Panel)(download, "pnlProgress").Visible)
+        restore()
+        Assert.Equal("Error Communicating with Server", message())
+        Assert.False(Find(Of Panel)(download, "pnlFinished").Visible)
+        Assert.True(Find(Of Panel)(download, "pnlFilter").Visible)
+        Assert.Equal(5L, Count("select count(*) from roads"))
+
         Find(Of Button)(download, "btnContinue").PerformClick()
         WaitFor(Function() Find(Of Panel)(download, "pnlFinished").Visible)
         download.Close()
@@ -102,6 +153,16 @@ Public Class WebServiceTests
         Find(Of ComboBox)(upload, "cboCounty").SelectedIndex = 18
         Find(Of TextBox)(upload, "txtUserName").Text = "rater"
         Find(Of TextBox)(upload, "txtPassword").Text = "secret"
+
+        ' Unreachable, the upload says so and shows no results; its first page stays for another start.
+        Dim restore As Action = Unreachable()
+        Dim message As Func(Of String) = AnswerMessage()
+        Find(Of Button)(upload, "btnStart").PerformClick()
+        WaitFor(Function() Not Find(Of Panel)(upload, "pnlProgress").Visible)
+        restore()
+        Assert.Equal("Error Communicating with Server", message())
+        Assert.False(Find(Of Panel)(upload, "pnlResults").Visible)
+
         Find(Of Button)(upload, "btnStart").PerformClick()
         WaitFor(Function() Find(Of Panel)(upload, "pnlResults").Visible)
         Assert.Equal(1L, Count("select count(*) from surfacecondition where synchFinished and synchError is null and RatingID = 1"))
@@ -118,6 +179,16 @@ Public Class WebServiceTests
         WaitFor(Function() Find(Of Button)(upload, "btnResultsNext").Enabled)
         upload.Close()
         Assert.Equal(2L, Count("select count(*) from surfacecondition where synchFinished and synchError is null"))
+
+        ' A rating with a one-letter lane is sent with its lane as it stands and refused alone.
+        AddRating(3, 201, 2.0, 2.5)
+        AddRating(4, 201, 2.5, 3.0)
+        TestDatabase.Execute("update surfacecondition set Lane = 'N' where RatingID = 4")
+        Dim uploaded As Boolean
+        OnWorker(Sub() uploaded = UploadData.UploadSurfaceConditions(1019, "rater", "secret"))
+        Assert.True(uploaded)
+        Assert.Equal(1L, Count("select count(*) from surfacecondition where synchFinished and RatingID = 3"))
+        Assert.Equal("Unknown lane type 'N'.", TestDatabase.Scalar("select synchError from surfacecondition where not synchFinished and RatingID = 4"))
 
         ' The server keeps the accepted ratings as the road's last PSCs.
         OnWorker(Sub() DownloadData.DownloadRoadLog(1019, "rater", "secret", "", "", ""))
