@@ -152,7 +152,8 @@ Public Class frmFindRoad
                 ' number's zero padding.
                 roads.RowFilter = "roadByName like '" & EscapeFilterText(txtSearch.Text) & "%'"
             Else
-                roads.RowFilter = "roadByNum like '" & EscapeFilterText(txtSearch.Text) & "%'"
+                ' The number is matched padded, as shown, or as typed without its leading zeros.
+                roads.RowFilter = "roadByNum like '" & EscapeFilterText(txtSearch.Text) & "%' or Convert(RoadNumber, 'System.String') like '" & EscapeFilterText(txtSearch.Text) & "%'"
             End If
         End If
     End Sub

@@ -31,6 +31,18 @@ Public Class RoadTreeTests
     End Sub
 
     <Fact>
+    Public Sub FindRoadMatchesANumberTypedWithOrWithoutItsZeros()
+        Using f As New frmFindRoad()
+            f.Show()
+            f.txtSearch.ForeColor = Drawing.Color.Black
+            For Each typed As String In {"42", "0004"}
+                f.txtSearch.Text = typed
+                Assert.Equal({"00042 - Main"}, f.lstRoads.Items.Cast(Of DataRowView).Select(Function(r) CStr(r("roadByNum"))))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RefStickCaptionsTheRoadsMeetingAtTheNode()
         Using f As New frmRefStick(100)
             Dim compass As RPCompass = f.Controls.OfType(Of RPCompass)().Single()
