@@ -63,6 +63,7 @@ Public Class frmNewRd
                                                 dmiInit.CalibrationRatio)
                     Me.DialogResult = DialogResult.OK
                 End If
+                dmiInit.Dispose()
             Else
                 ' Without a DMI, the port is passed as empty and the calibration ratio as zero.
                 _roadInfo = New clsRoadInfo(CInt(txtRoadNumber.Text), _
@@ -89,9 +90,8 @@ Public Class frmNewRd
         Dim hasData As Boolean = False
         ' This clears the tooltips from the previous OK attempt before revalidating.
         If Not tip Is Nothing Then tip.RemoveAll()
-        ' A five-character numeric text passes this check, e.g. "00123", which is the form btnFind
-        ' writes.
-        If Not (IsNumeric(txtRoadNumber.Text) And txtRoadNumber.Text.Length = 5) Then
+        ' Five digits pass this check, e.g. "00123", which is the form btnFind writes.
+        If Not txtRoadNumber.Text Like "#####" Then
             hasData = True
             SetControlValid(txtRoadNumber, False, "Road number must be a five digit integer.")
         Else
@@ -118,8 +118,9 @@ Public Class frmNewRd
             SetControlValid(txtRdBMP, False, "Road BMP must be greater than road EMP when mileposts are reversed.")
             SetControlValid(txtRdEMP, False, "Road EMP must be less than road BMP when mileposts are reversed.")
         End If
-        ' When reversed, the segment BMP must lie above the road EMP and at or below the road BMP.
-        If Not (IsNumeric(txtSegBMP.Text) AndAlso _
+        ' When reversed, the segment BMP must lie above the road EMP and at or below the road BMP,
+        ' so it is flagged too while either road milepost is not a number.
+        If Not (IsNumeric(txtSegBMP.Text) AndAlso IsNumeric(txtRdBMP.Text) AndAlso IsNumeric(txtRdEMP.Text) AndAlso _
             CDec(txtSegBMP.Text) >= 0 AndAlso _
             CDec(txtSegBMP.Text) <= CDec(txtRdBMP.Text) AndAlso _
             CDec(txtSegBMP.Text) > CDec(txtRdEMP.Text)) Then
@@ -169,7 +170,7 @@ Public Class frmNewRd
         Dim hasData As Boolean = False
         ' This clears the tooltips from the previous OK attempt before revalidating.
         If Not tip Is Nothing Then tip.RemoveAll()
-        If Not (IsNumeric(txtRoadNumber.Text) And txtRoadNumber.Text.Length = 5) Then
+        If Not txtRoadNumber.Text Like "#####" Then
             hasData = True
             SetControlValid(txtRoadNumber, False, "Road number must be a five digit integer.")
         Else
@@ -197,8 +198,8 @@ Public Class frmNewRd
             End If
         End If
         ' When not reversed, the segment BMP must lie at or above the road BMP and strictly below
-        ' the road EMP.
-        If Not (IsNumeric(txtSegBMP.Text) AndAlso _
+        ' the road EMP, so it is flagged too while either road milepost is not a number.
+        If Not (IsNumeric(txtSegBMP.Text) AndAlso IsNumeric(txtRdBMP.Text) AndAlso IsNumeric(txtRdEMP.Text) AndAlso _
                 CDec(txtSegBMP.Text) >= 0 AndAlso _
                 CDec(txtSegBMP.Text) >= CDec(txtRdBMP.Text) AndAlso _
                 CDec(txtSegBMP.Text) < CDec(txtRdEMP.Text)) Then
@@ -258,14 +259,16 @@ Public Class frmNewRd
         Try
             txtRater.Text = props.Rater
             Dim maxWidth As Single = 0
+            Dim g As Graphics = cboLane.CreateGraphics()
             ' The drop-down is widened to fit the longest "code - description" entry so that none
             ' is cut off.
             For i As Integer = 0 To props.LaneTypes.Rows.Count - 1
                 cboLane.Items.Add(props.LaneTypes.Rows(i)("lanecode") & " - " & props.LaneTypes.Rows(i)("description"))
-                If cboLane.CreateGraphics.MeasureString(CStr(props.LaneTypes.Rows(i)("lanecode") & " - " & props.LaneTypes.Rows(i)("description")), cboLane.Font).Width > maxWidth Then
-                    maxWidth = cboLane.CreateGraphics.MeasureString(CStr(props.LaneTypes.Rows(i)("lanecode") & " - " & props.LaneTypes.Rows(i)("description")), cboLane.Font).Width
+                If g.MeasureString(CStr(props.LaneTypes.Rows(i)("lanecode") & " - " & props.LaneTypes.Rows(i)("description")), cboLane.Font).Width > maxWidth Then
+                    maxWidth = g.MeasureString(CStr(props.LaneTypes.Rows(i)("lanecode") & " - " & props.LaneTypes.Rows(i)("description")), cboLane.Font).Width
                 End If
             Next
+            g.Dispose()
             cboLane.DropDownWidth = CInt(maxWidth)
             ' -1 means no lane choice is saved. In that case the first lane is picked if the list
             ' has any.

@@ -215,7 +215,7 @@ Public Class frmSetSeg
                     If radFlex.Checked Then
 
                         ' Chooses the validator by direction, as in the same-type path.
-                        If Not IIf(myparent.RoadInfo.IsReversed, Descending(myparent), Ascending(myparent)) Then
+                        If Not If(myparent.RoadInfo.IsReversed, Descending(myparent), Ascending(myparent)) Then
                             If _doSave Then
                                 myparent.WriteToDB()
                             End If
@@ -237,7 +237,7 @@ Public Class frmSetSeg
                             Close()
                         End If
                     Else
-                        If Not IIf(myparent.RoadInfo.IsReversed, Descending(myparent), Ascending(myparent)) Then
+                        If Not If(myparent.RoadInfo.IsReversed, Descending(myparent), Ascending(myparent)) Then
                             If _doSave Then
                                 myparent.WriteToDB()
                             End If

@@ -98,6 +98,22 @@ Public Class RatingTests
                End Sub)
         rate.btnSet.PerformClick()
         Assert.Equal("0.200", rate.lblSegBMP.Text)
+        ' A pavement change on the reversed road marks what the reversed check finds: a segment
+        ' from 0.05 down 0.1 runs past the road's end, so the length is flagged.
+        Dim lenMark As Drawing.Color
+        Answer(Function(f) TypeOf f Is frmSetSeg,
+               Sub(f)
+                   Dim d As frmSetSeg = DirectCast(f, frmSetSeg)
+                   d.txtSegBMP.Text = "0.05"
+                   d.txtLen.Text = "0.1"
+                   d.radRigid.Checked = True
+                   Answer(Function(m) m.Text = "Info", Sub(m) m.DialogResult = DialogResult.Yes)
+                   d.btnOk.PerformClick()
+                   lenMark = d.txtLen.BackColor
+                   d.btnCancel.PerformClick()
+               End Sub)
+        rate.btnSet.PerformClick()
+        Assert.Equal(Drawing.Color.Yellow, lenMark)
         rate.btnAuto.PerformClick()
         Answer(Function(f) f.Text = "Ratings Complete", Sub(f) f.Close())
         rate.btnSet.PerformClick()
@@ -139,12 +155,32 @@ Public Class RatingTests
     End Sub
 
     <Fact>
+    Public Sub NewRoadFlagsAMissingRoadEmpInsteadOfFailing()
+        For Each reversed As Boolean In {False, True}
+            Using d As New frmNewRd(New clsApplicationProperties())
+                d.Show()
+                d.txtRoadNumber.Text = "00046"
+                d.txtRater.Text = "AB"
+                d.chkReverse.Checked = reversed
+                d.txtRdBMP.Text = "0.2"
+                d.txtSegBMP.Text = "0.2"
+                d.btnOk.PerformClick()
+                Assert.Equal({Drawing.Color.Yellow, Drawing.Color.Yellow}, {d.txtRdEMP.BackColor, d.txtSegBMP.BackColor})
+                Assert.Null(d.RoadInfo)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub HotKeyAddsToItsDistressOnlyWhileHotKeysAreOn()
         Dim rate As frmFlex = DirectCast(NewRoad("00045", NB, False), frmFlex)
         rate.btn50.PerformClick()
         ' The shipped properties hold 7 for low alligator; the keypad 7 counts as 7.
         Press(rate, Keys.NumPad7)
         Assert.Equal("50 FT", rate.btnA1.Text)
+        ' Transverse (1) adds the cracks per click, 1, as its button does.
+        Press(rate, Keys.D1)
+        Assert.Equal("1", rate.btnT1.Text)
         rate.btnHotKeys.PerformClick()
         Assert.Equal(frmRate.HotKeyStates.Off, rate.HotKeyState)
         Press(rate, Keys.D7)
