@@ -39,6 +39,11 @@ Public Class frmRate
     ''' Previous DMI reading in miles, used by the reversed end-of-segment test.
     ''' </summary>
     Private lastDist As Decimal
+    ''' <summary>
+    ''' Set when a reply queues DMI_IncrementOrQuit and cleared when it has run, so replies that
+    ''' arrive before the segment advances queue no second advance or end-of-road save.
+    ''' </summary>
+    Private incrementQueued As Boolean
 
     Private _hotKeyStatus As HotKeyStates
     Private Delegate Sub IncrementSegmentDelegate()
@@ -225,9 +230,9 @@ Public Class frmRate
     End Sub
 
     ''' <summary>
-    ''' Runs on the UI thread from queued calls. _endOfRoad keeps further queued calls that run
-    ''' while the end-of-road dialogs are open from saving and prompting a second time. It is
-    ''' cleared again once SaveAndQuitRoad returns.
+    ''' Runs on the UI thread from a queued call. Until it clears incrementQueued at its end, no
+    ''' reply queues another, even while the end-of-road dialogs are open; _endOfRoad guards the
+    ''' end-of-road save and prompts as well.
     ''' </summary>
     Private Sub DMI_IncrementOrQuit()
         If RoadInfo.SegEMP <> RoadInfo.RoadEMP Then
@@ -249,6 +254,7 @@ Public Class frmRate
             End If
             _endOfRoad = False
         End If
+        incrementQueued = False
     End Sub
 
     Private Sub SaveAndQuitRoad()
@@ -436,7 +442,9 @@ Public Class frmRate
             textColumn.Alignment = HorizontalAlignment.Center
             textColumn.MappingName = "ratingdate"
             ' Wide enough for a ten-character date in the header font, plus 10 pixels.
-            textColumn.Width = dg.CreateGraphics.MeasureString("12/31/2055", dg.HeaderFont).Width + 10
+            Using g As Graphics = dg.CreateGraphics
+                textColumn.Width = g.MeasureString("12/31/2055", dg.HeaderFont).Width + 10
+            End Using
             textColumn.HeaderText = "DATE"
             grdstyle.GridColumnStyles.Add(textColumn)
             textColumn = Nothing
@@ -648,14 +656,14 @@ Public Class frmRate
                                 If Not RoadInfo.IsReversed AndAlso ((CDec(tokens(1)) - RoadInfo.SegBMP) >= RoadInfo.SegLength) Then
                                     ' Queued to the UI thread. doWarning is re-armed so the next
                                     ' segment gets its own spoken warning.
-                                    Me.BeginInvoke(New IncrementSegmentDelegate(AddressOf DMI_IncrementOrQuit))
+                                    If Not incrementQueued Then incrementQueued = True : Me.BeginInvoke(New IncrementSegmentDelegate(AddressOf DMI_IncrementOrQuit))
                                     doWarning = True
                                 Else
                                     ' Reversed rating counts down. The segment ends when the
                                     ' reading is below SegBMP and has either dropped by SegLength
                                     ' or risen above the previous reading.
                                     If RoadInfo.IsReversed AndAlso CDec(tokens(1)) < RoadInfo.SegBMP AndAlso ((RoadInfo.SegBMP - CDec(tokens(1))) >= RoadInfo.SegLength OrElse CDec(tokens(1)) > lastDist) Then
-                                        Me.BeginInvoke(New IncrementSegmentDelegate(AddressOf DMI_IncrementOrQuit))
+                                        If Not incrementQueued Then incrementQueued = True : Me.BeginInvoke(New IncrementSegmentDelegate(AddressOf DMI_IncrementOrQuit))
                                         doWarning = True
                                     Else
                                         ' The warning fires only when the rounded gap is exactly
@@ -677,7 +685,7 @@ Public Class frmRate
                             End If
                             ' Updated after the checks so the reversed test above compares against
                             ' the previous reading.
-                            lastDist = CDec(tokens(1))
+                            If IsNumeric(tokens(1)) Then lastDist = CDec(tokens(1))
                         End If
                     Case "C"
                     Case "S"

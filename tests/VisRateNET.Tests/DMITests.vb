@@ -105,10 +105,39 @@ Public Class DMITests
                 start = DateTime.Now.AddMilliseconds(300)
                 WaitFor(Function() DateTime.Now > start)
                 Assert.Equal(held, reads())
+                ' Replies read before the form handles the first past a segment's end advance it
+                ' once: two at a time past the road's end step one segment, and three on the last
+                ' segment save it and prompt once (No closes the form).
+                Dim prompts As New List(Of Form)
+                Dim answering As New Timer() With {.Interval = 50}
+                AddHandler answering.Tick, Sub()
+                                               For Each c As frmClosing In Application.OpenForms.OfType(Of frmClosing)().Where(Function(x) x.Visible AndAlso Not prompts.Contains(x)).ToArray()
+                                                   prompts.Add(c)
+                                                   c.btnNo.PerformClick()
+                                               Next
+                                           End Sub
+                answering.Start()
+                Dim incoming As Reflection.MethodInfo = GetType(frmRate).GetMethod("Communication_IncomingMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim segs As New List(Of Decimal)
+                For Each n As Integer In {2, 2, 2, 2, 2, 2, 2, 2, 3}
+                    If main.tcRating.TabPages.Count = 0 Then Exit For
+                    For i As Integer = 1 To n
+                        ' 0x700 pulses at 0.3 ft read as 0.1018 mile.
+                        incoming.Invoke(rate, New Object() {If(reversed, ":T0 0 0 9|00", ":T0 700 0 1|00")})
+                    Next
+                    start = DateTime.Now.AddMilliseconds(200)
+                    WaitFor(Function() DateTime.Now > start)
+                    segs.Add(rate.RoadInfo.SegBMP)
+                Next
+                answering.Dispose()
+                Assert.Equal(Enumerable.Range(2, 8).Concat({9}).Select(Function(k) If(reversed, 0.1D - k * 0.01D, k * 0.01D)), segs)
+                Assert.Equal(1, prompts.Count)
+                Assert.Equal(0, main.tcRating.TabPages.Count)
                 rate.blnsaved = True
             End Using
         Next
-        Assert.Equal("0.00-0.01 0.09-0.10", String.Join(" ", Rows("select BMP, EMP from SurfaceCondition order by RatingID")))
+        Assert.Equal(Enumerable.Range(0, 10).Concat(Enumerable.Range(0, 10).Reverse()).Select(Function(k) String.Format("{0:0.00}-{1:0.00}", k * 0.01D, k * 0.01D + 0.01D)),
+                     Rows("select BMP, EMP from SurfaceCondition order by RatingID"))
     End Sub
 
     Private Shared Function Rows(ByVal sql As String) As String()
