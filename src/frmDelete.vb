@@ -171,6 +171,8 @@ Public Class frmDelete
             MsgBox(ex.Message)
             ' The message is shown first, then the exception leaves Load.
             Throw ex
+        Finally
+            pull.Connection.Close()
         End Try
 
     End Sub

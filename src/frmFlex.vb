@@ -485,8 +485,10 @@ Public Class frmFlex
                 Dim lbl As New Label
                 lbl.Text = "Adjust the number of transverse cracks recorded" & vbCrLf & "with each button click by changing the value below."
                 lbl.Font = Label11.Font
-                lbl.Width = CType(lbl.CreateGraphics.MeasureString(lbl.Text, lbl.Font).Width, Integer)
-                lbl.Height = CType(lbl.CreateGraphics.MeasureString(lbl.Text, lbl.Font).Height, Integer) * 2
+                Using g As Graphics = lbl.CreateGraphics
+                    lbl.Width = CType(g.MeasureString(lbl.Text, lbl.Font).Width, Integer)
+                    lbl.Height = CType(g.MeasureString(lbl.Text, lbl.Font).Height, Integer) * 2
+                End Using
                 lbl.TextAlign = ContentAlignment.MiddleCenter
                 lbl.ForeColor = Color.White
                 .Controls.Add(lbl)

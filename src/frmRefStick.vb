@@ -291,7 +291,8 @@ Public Class RPCompass
         End If
         ' The 8 px dot is drawn last, centred on (axis, 100), so it sits over the line ends.
         g.FillEllipse(Brushes.YellowGreen, vertAxis - 4, 96, 8, 8)
-
+        RefPointPen.Dispose()
+        b.Dispose()
     End Sub
 
 
