@@ -9,7 +9,7 @@ Public Class RigidSegmentDistresses
     ''' </summary>
     Private _rInfo As clsRoadInfo
     Private _cracking As New Cracking
-    Private _jointCracking As New JointAndCrackSpalling
+    Private _jointAndCrackSpalling As New JointAndCrackSpalling
     Private _pumping As New PumpingAndBlowing
     Private _faulting As New Faulting
     Private _patching As New RigidPatching
@@ -41,9 +41,9 @@ Public Class RigidSegmentDistresses
         End Get
     End Property
 
-    Public ReadOnly Property JoinAndCrackSpalling() As JointAndCrackSpalling
+    Public ReadOnly Property JointAndCrackSpalling() As JointAndCrackSpalling
         Get
-            Return _jointCracking
+            Return _jointAndCrackSpalling
         End Get
     End Property
 
@@ -114,13 +114,13 @@ Public Class RigidSegmentDistresses
 
                 'Equations for Joint and Crack Spalling
                 'high Joint and Crack Spallig
-                weightedDefects += 0.075 * Math.Pow(JoinAndCrackSpalling.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Hi, Cracking.Measure(DistressBase.Severity.Low), Cracking.Measure(DistressBase.Severity.Medium), Cracking.Measure(DistressBase.Severity.Hi)), 1.14)
+                weightedDefects += 0.075 * Math.Pow(JointAndCrackSpalling.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Hi, Cracking.Measure(DistressBase.Severity.Low), Cracking.Measure(DistressBase.Severity.Medium), Cracking.Measure(DistressBase.Severity.Hi)), 1.14)
 
                 'med  
-                weightedDefects += 0.0061 * Math.Pow(JoinAndCrackSpalling.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Medium, Cracking.Measure(DistressBase.Severity.Low), Cracking.Measure(DistressBase.Severity.Medium), Cracking.Measure(DistressBase.Severity.Hi)), 1.27)
+                weightedDefects += 0.0061 * Math.Pow(JointAndCrackSpalling.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Medium, Cracking.Measure(DistressBase.Severity.Low), Cracking.Measure(DistressBase.Severity.Medium), Cracking.Measure(DistressBase.Severity.Hi)), 1.27)
 
                 'low  
-                weightedDefects += 0.0034 * Math.Pow(JoinAndCrackSpalling.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Low, Cracking.Measure(DistressBase.Severity.Low), Cracking.Measure(DistressBase.Severity.Medium), Cracking.Measure(DistressBase.Severity.Hi)), 1.03)
+                weightedDefects += 0.0034 * Math.Pow(JointAndCrackSpalling.PercentOfSegment(_rInfo.SegLength, DistressBase.Severity.Low, Cracking.Measure(DistressBase.Severity.Low), Cracking.Measure(DistressBase.Severity.Medium), Cracking.Measure(DistressBase.Severity.Hi)), 1.03)
 
 
                 'Equation for pumping and blowing
@@ -200,7 +200,7 @@ Public Class RigidSegmentDistresses
         _rInfo = rInfo
 
         AddHandler _cracking.MeasureChanged, AddressOf MeasureChanged
-        AddHandler _jointCracking.MeasureChanged, AddressOf MeasureChanged
+        AddHandler _jointAndCrackSpalling.MeasureChanged, AddressOf MeasureChanged
         AddHandler _patching.MeasureChanged, AddressOf MeasureChanged
         AddHandler _pumping.MeasureChanged, AddressOf MeasureChanged
         AddHandler _faulting.MeasureChanged, AddressOf MeasureChanged
@@ -219,7 +219,7 @@ Public Class RigidSegmentDistresses
     ''' </summary>
     Public Sub ResetAll()
         _cracking.ResetAll()
-        _jointCracking.ResetAll()
+        _jointAndCrackSpalling.ResetAll()
         _pumping.ResetAll()
         _faulting.ResetAll()
         _patching.ResetAll()

@@ -72,14 +72,11 @@ Public Class Wear
     'Overides the Undo method so it will remove the most recent extent change upon undo
     Public Overrides Sub Undo()
 
-        Dim sev As Severity
-
         ' Drops the most recently pushed severity and goes back to the one before it. The starting
         ' Low stays at the bottom, so once only it is left Undo keeps Low.
         If _extentChanges.Count > 1 Then _extentChanges.Pop()
-        sev = _extentChanges.Peek()
 
-        Me.LowValue = sev
+        Me.LowValue = _extentChanges.Peek()
 
     End Sub
 

@@ -8,9 +8,9 @@ Imports System.Data.OleDb
 Public Class clsEditSegmentData
 
 
-#Region " TableInex enum "
+#Region " TableIndex enum "
 
-    Public Enum TableInex As Int32
+    Public Enum TableIndex As Int32
         SurfaceConditions
     End Enum
 

@@ -11,7 +11,7 @@ Public Class frmEditSingle
         InitializeComponent()
         props = ApplicationProperties
         segData = New clsEditSegmentData(RatingID)
-        dgRating.DataSource = segData.DataSet.Tables(clsEditSegmentData.TableInex.SurfaceConditions)
+        dgRating.DataSource = segData.DataSet.Tables(clsEditSegmentData.TableIndex.SurfaceConditions)
         dgRating.Columns("RatingID").ReadOnly = True
     End Sub
 

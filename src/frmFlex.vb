@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class frmFlex
 
-    Private flexDistresses As VisRate.NET.FlexibleSegemtDistresses
+    Private flexDistresses As VisRate.NET.FlexibleSegmentDistresses
     Private _transInc As Integer = 1
     Private transverseMultiplierForm As Form
 
@@ -27,7 +27,7 @@ Public Class frmFlex
         ' add handlers to the distress panel mouse enter
         AddMouseEnterHandler(fpnlDistresses)
         AddMouseLeaveHandler(fpnlDistresses)
-        flexDistresses = New VisRate.NET.FlexibleSegemtDistresses(RoadInfo)
+        flexDistresses = New VisRate.NET.FlexibleSegmentDistresses(RoadInfo)
         BindDistressButtons()
         AddHandler flexDistresses.PSCchanged, AddressOf PSCchanged
         AddHandler RoadInfo.SegmentLengthChanged, AddressOf RoadInfo_SegmentLengthChanged
@@ -332,22 +332,22 @@ Public Class frmFlex
         cbo.Items.Add(DistressExtentBase.Extent.LAN.ToString)
     End Sub
 
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFlex_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         blnloaded = True
     End Sub
 
     Friend Overrides Sub WriteToDB()
         Try
-            Dim dcmDisp As Decimal
+            Dim dcmBmp As Decimal
             Dim dcmEmp As Decimal
             ' On a reversed segment, SegBMP is the far end, so the stored range runs backward from
             ' it. For example, SegBMP 5.00 and SegLength 0.25 give BMP 4.75 and EMP 5.00 when
             ' reversed, and 5.00 and 5.25 otherwise.
             If RoadInfo.IsReversed Then
-                dcmDisp = RoadInfo.SegBMP - RoadInfo.SegLength
+                dcmBmp = RoadInfo.SegBMP - RoadInfo.SegLength
                 dcmEmp = RoadInfo.SegBMP
             Else
-                dcmDisp = RoadInfo.SegBMP
+                dcmBmp = RoadInfo.SegBMP
                 dcmEmp = RoadInfo.SegBMP + RoadInfo.SegLength 'most common approach
             End If
 
@@ -358,7 +358,7 @@ Public Class frmFlex
                 .Item("RoadNumber") = RoadInfo.RoadNumber
                 .Item("RoadName") = RoadInfo.RoadName
                 .Item("DateRated") = dtpDate.Text
-                .Item("BMP") = dcmDisp
+                .Item("BMP") = dcmBmp
                 .Item("EMP") = dcmEmp
                 .Item("Lane") = RoadInfo.Lanes
                 .Item("Comments") = IIf(txtComment.Text = "", DBNull.Value, txtComment.Text)
@@ -466,7 +466,7 @@ Public Class frmFlex
                 btn.Text = "OK"
                 btn.BackColor = SystemColors.Control
                 .Controls.Add(btn)
-                btn.Location = New Point((CType(.Width / 2, Double) - CType(btn.Width / 2, Double)), CType(.Height / 2, Double))
+                btn.Location = New Point((.Width / 2 - btn.Width / 2), .Height / 2)
                 AddHandler btn.Click, AddressOf TransverseButton_Click
 
                 Dim nud As New NumericUpDown
@@ -477,7 +477,7 @@ Public Class frmFlex
                 nud.Value = _transInc
                 nud.Width = 50
                 .Controls.Add(nud)
-                nud.Location = New Point((CType(.Width / 2, Double) - CType(nud.Width / 2, Double)), CType(.Height / 2, Double) - nud.Height)
+                nud.Location = New Point((.Width / 2 - nud.Width / 2), .Height / 2 - nud.Height)
                 ' Changes apply as soon as the value moves. The OK button only closes the overlay,
                 ' and there is no way to cancel.
                 AddHandler nud.ValueChanged, AddressOf TransverseIncrementChanged
@@ -492,7 +492,7 @@ Public Class frmFlex
                 lbl.TextAlign = ContentAlignment.MiddleCenter
                 lbl.ForeColor = Color.White
                 .Controls.Add(lbl)
-                lbl.Location = New Point((CType(.Width / 2, Double) - CType(lbl.Width / 2, Double)), CType(.Height / 2, Double) - nud.Height - lbl.Height - 10)
+                lbl.Location = New Point((.Width / 2 - lbl.Width / 2), .Height / 2 - nud.Height - lbl.Height - 10)
 
                 .ShowDialog()
             End With

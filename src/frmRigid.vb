@@ -25,9 +25,9 @@ Public Class frmRigid
             btnC2.Bind(CInt(RoadInfo.SegLengthInFeet), .Cracking, DistressBase.Severity.Medium, Increment, False)
             btnC3.Bind(CInt(RoadInfo.SegLengthInFeet), .Cracking, DistressBase.Severity.Hi, Increment, False)
 
-            btnJC1.Bind(CInt(RoadInfo.SegLengthInFeet), .JoinAndCrackSpalling, DistressBase.Severity.Low, Increment, False)
-            btnJC2.Bind(CInt(RoadInfo.SegLengthInFeet), .JoinAndCrackSpalling, DistressBase.Severity.Medium, Increment, False)
-            btnJC3.Bind(CInt(RoadInfo.SegLengthInFeet), .JoinAndCrackSpalling, DistressBase.Severity.Hi, Increment, False)
+            btnJC1.Bind(CInt(RoadInfo.SegLengthInFeet), .JointAndCrackSpalling, DistressBase.Severity.Low, Increment, False)
+            btnJC2.Bind(CInt(RoadInfo.SegLengthInFeet), .JointAndCrackSpalling, DistressBase.Severity.Medium, Increment, False)
+            btnJC3.Bind(CInt(RoadInfo.SegLengthInFeet), .JointAndCrackSpalling, DistressBase.Severity.Hi, Increment, False)
 
             btnPB1.Bind(CInt(RoadInfo.SegLengthInFeet), .PumpingAndBlowing, DistressBase.Severity.Low, Increment, False)
             btnPB2.Bind(CInt(RoadInfo.SegLengthInFeet), .PumpingAndBlowing, DistressBase.Severity.Medium, Increment, False)
@@ -153,7 +153,7 @@ Public Class frmRigid
     End Sub
 
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRigid_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         blnloaded = True
         ' These handlers are attached only at Load, after the constructor has checked radLow. That
         ' first setting therefore neither sets the wear severity nor clears blnsaved.
@@ -248,9 +248,9 @@ Public Class frmRigid
             .Item("pc2") = Me.rigidDistresses.Cracking.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Medium)
             .Item("pc3") = Me.rigidDistresses.Cracking.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Hi)
             ' set Joint and crack spalling values
-            .Item("jc1") = Me.rigidDistresses.JoinAndCrackSpalling.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Low, Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Low), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Medium), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Hi))
-            .Item("jc2") = Me.rigidDistresses.JoinAndCrackSpalling.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Medium, Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Low), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Medium), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Hi))
-            .Item("jc3") = Me.rigidDistresses.JoinAndCrackSpalling.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Hi, Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Low), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Medium), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Hi))
+            .Item("jc1") = Me.rigidDistresses.JointAndCrackSpalling.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Low, Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Low), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Medium), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Hi))
+            .Item("jc2") = Me.rigidDistresses.JointAndCrackSpalling.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Medium, Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Low), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Medium), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Hi))
+            .Item("jc3") = Me.rigidDistresses.JointAndCrackSpalling.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Hi, Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Low), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Medium), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Hi))
             ' set pumping and blowing vaues
             .Item("pb1") = Me.rigidDistresses.PumpingAndBlowing.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Low, Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Low), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Medium), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Hi))
             .Item("pb2") = Me.rigidDistresses.PumpingAndBlowing.PercentOfSegment(RoadInfo.SegLength, DistressBase.Severity.Medium, Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Low), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Medium), Me.rigidDistresses.Cracking.Measure(DistressBase.Severity.Hi))

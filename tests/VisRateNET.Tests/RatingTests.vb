@@ -275,14 +275,14 @@ Public Class RatingTests
     <Fact>
     Public Sub PscFollowsTheWeightedDistressesAndStopsAtZero()
         Dim road As New clsRoadInfo(42, "Main St", 0D, 1D, 0D, 1D, "NB - Northbound", "AB", New clsApplicationProperties())
-        Dim d As New FlexibleSegemtDistresses(road)
+        Dim d As New FlexibleSegmentDistresses(road)
         ' 10% medium alligator on a mile: 1056 of 10560 feet.
         d.Alligator.Increment(5280, 1056, DistressBase.Severity.Medium)
         Assert.Equal(60, d.PSC)
         d.Alligator.Increment(5280, 10560, DistressBase.Severity.Hi)
         Assert.Equal(0, d.PSC)
         ' 10% high patching counts at its 0.75 weight: ADV 15.8 x 7.5^0.5 = 43.
-        Dim p As New FlexibleSegemtDistresses(road)
+        Dim p As New FlexibleSegmentDistresses(road)
         p.Patching.Increment(5280, 1056, DistressBase.Severity.Hi)
         Assert.Equal(57, p.PSC)
     End Sub

@@ -2,7 +2,7 @@
 ''' Holds all twelve distress records for one flexible segment. Only alligator, patching,
 ''' longitudinal and transverse feed PSC and TotalCrackLength.
 ''' </summary>
-Public Class FlexibleSegemtDistresses
+Public Class FlexibleSegmentDistresses
 #Region " Private Variables "
     Private _rInfo As clsRoadInfo
 
