@@ -291,14 +291,14 @@ Public Class CommManager
             End Try
         End If
     End Sub
-    Private _recievedCommand As String
+    Private _receivedCommand As String
     Private Sub BufferCommand(ByVal text As String)
-        _recievedCommand += text
+        _receivedCommand += text
         Dim command As String
-        While _recievedCommand.Contains("|") AndAlso _recievedCommand.IndexOf("|") + 2 < _recievedCommand.Length
-            command = _recievedCommand.Substring(0, _recievedCommand.IndexOf("|") + 3)
+        While _receivedCommand.Contains("|") AndAlso _receivedCommand.IndexOf("|") + 2 < _receivedCommand.Length
+            command = _receivedCommand.Substring(0, _receivedCommand.IndexOf("|") + 3)
             commandProcessed = True
-            _recievedCommand = _recievedCommand.Substring(command.Length)
+            _receivedCommand = _receivedCommand.Substring(command.Length)
             RaiseEvent IncomingMessage(command)
         End While
     End Sub

@@ -141,7 +141,7 @@ Public Class DMICommands
 
     End Function
 
-    Public Enum Annuciator As Integer
+    Public Enum Annunciator As Integer
         KM_DIST
         FT_DIST
         MI_DIST
@@ -154,7 +154,7 @@ Public Class DMICommands
         ProgramNumber
         KPH_Speed
         HundredsDigitSpeed
-        DislayHeaders
+        DisplayHeaders
         MPH_Speed
         CountHold
         DisplayHold

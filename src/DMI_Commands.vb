@@ -98,13 +98,13 @@ Module DMI_Commands
     Public Function SetDist(ByVal pulses As Integer) As String
         Dim msb As String
         Dim lsb As String
-        Dim cal As Integer
+        Dim highPart As Integer
 
         ' Splits the count at 65535. Example: 70000 pulses gives a high part of 1 and a low part
         ' of 70000 - 65535 = 4465, sent as ":S:S1 1171".
-        cal = Math.Floor(pulses / 65535)
-        msb = Convert.ToString(cal, 16).ToUpper
-        lsb = Convert.ToString(pulses - (cal * 65535), 16).ToUpper
+        highPart = Math.Floor(pulses / 65535)
+        msb = Convert.ToString(highPart, 16).ToUpper
+        lsb = Convert.ToString(pulses - (highPart * 65535), 16).ToUpper
 
         Dim message As String = String.Format(":S:S{0} {1}", msb, lsb)
         Return String.Format("{0}|{1}", message, HexCheckSum(message))
@@ -206,7 +206,7 @@ Module DMI_Commands
     End Function
 
 
-    Public Enum Annuciator As Integer
+    Public Enum Annunciator As Integer
         KM_DIST
         FT_DIST
         MI_DIST
@@ -219,7 +219,7 @@ Module DMI_Commands
         ProgramNumber
         KPH_Speed
         HundredsDigitSpeed
-        DislayHeaders
+        DisplayHeaders
         MPH_Speed
         CountHold
         DisplayHold

@@ -247,9 +247,8 @@ Public Class Speak
             If Listen Then ToggleRecognizerOnOff(True)
             Exit Sub
         End If
-        Dim Grammar As String = e.Result.Grammar.Name
         ' A grammar whose name is not listed here raises nothing.
-        Select Case Grammar
+        Select Case e.Result.Grammar.Name
             Case VisRateGrammar.StandardDistress.ToString
                 Dim firstVal As String = ""
                 Dim splitResult() As String = Nothing

@@ -381,7 +381,7 @@ Public Class clsApplicationProperties
     ''' </summary>
     Public Sub LoadProperties()
         Dim da As OleDbDataAdapter
-        Dim dt2 As DataTable
+        Dim dtProperties As DataTable
         Dim cmd As OleDbCommand
 
         Try
@@ -399,136 +399,136 @@ Public Class clsApplicationProperties
             da.Dispose()
 
             'read from the properties table to get a default distress length and number of cracks
-            dt2 = New DataTable
+            dtProperties = New DataTable
             da = New OleDbDataAdapter
             cmd = New OleDbCommand
             cmd.CommandText = "select * from properties"
             cmd.Connection = Connect()
             cmd.CommandType = CommandType.Text
             da.SelectCommand = cmd
-            da.Fill(dt2)
-            If dt2.Rows.Count > 0 Then
+            da.Fill(dtProperties)
+            If dtProperties.Rows.Count > 0 Then
                 'read if exists
-                If Not dt2.Rows(0)("Rater") Is DBNull.Value Then
-                    _rater = dt2.Rows(0)("Rater")
+                If Not dtProperties.Rows(0)("Rater") Is DBNull.Value Then
+                    _rater = dtProperties.Rows(0)("Rater")
                 Else
                     _rater = ""
                 End If
 
-                If Not dt2.Rows(0)("DistressLength") Is DBNull.Value Then
-                    _disLen = dt2.Rows(0)("DistressLength")
+                If Not dtProperties.Rows(0)("DistressLength") Is DBNull.Value Then
+                    _disLen = dtProperties.Rows(0)("DistressLength")
                 Else
                     _disLen = 1
                 End If
 
-                If Not dt2.Rows(0)("NumberCracks") Is DBNull.Value Then
-                    _numCracks = dt2.Rows(0)("NumberCracks")
+                If Not dtProperties.Rows(0)("NumberCracks") Is DBNull.Value Then
+                    _numCracks = dtProperties.Rows(0)("NumberCracks")
                 Else
                     _numCracks = 1
                 End If
 
-                If Not dt2.Rows(0)("LanesRated") Is DBNull.Value Then
-                    _laneIndex = dt2.Rows(0)("LanesRated")
+                If Not dtProperties.Rows(0)("LanesRated") Is DBNull.Value Then
+                    _laneIndex = dtProperties.Rows(0)("LanesRated")
                 Else
                     _laneIndex = -1
                 End If
 
-                If Not dt2.Rows(0)("SegmentLength") Is DBNull.Value Then
+                If Not dtProperties.Rows(0)("SegmentLength") Is DBNull.Value Then
                     ' Round-trips through Decimal, so a stored 0.5 becomes "0.5".
-                    _segLen = CStr(CDec(dt2.Rows(0)("SegmentLength")))
+                    _segLen = CStr(CDec(dtProperties.Rows(0)("SegmentLength")))
                 Else
                     _segLen = ""
                 End If
 
-                If Not dt2.Rows(0)("AdminID") Is DBNull.Value Then
-                    _adminID = dt2.Rows(0)("AdminID")
+                If Not dtProperties.Rows(0)("AdminID") Is DBNull.Value Then
+                    _adminID = dtProperties.Rows(0)("AdminID")
                 Else
                     _adminID = -1
                 End If
 
-                If Not dt2.Rows(0)("SerialPort") Is DBNull.Value Then
-                    _serialPort = dt2.Rows(0)("SerialPort").ToString
+                If Not dtProperties.Rows(0)("SerialPort") Is DBNull.Value Then
+                    _serialPort = dtProperties.Rows(0)("SerialPort").ToString
                 Else
                     _serialPort = ""
                 End If
 
                 ' These four columns are read without a null check. A null value here makes
                 ' the Boolean conversion throw.
-                _fill = dt2.Rows(0)("AutoFill")
-                _core = dt2.Rows(0)("CoreOnly")
-                _useDMI = dt2.Rows(0)("UseDMI")
-                _useVoice = dt2.Rows(0)("UseVoice")
+                _fill = dtProperties.Rows(0)("AutoFill")
+                _core = dtProperties.Rows(0)("CoreOnly")
+                _useDMI = dtProperties.Rows(0)("UseDMI")
+                _useVoice = dtProperties.Rows(0)("UseVoice")
 
-                If Not dt2.Rows(0)("T1Key") Is DBNull.Value Then
+                If Not dtProperties.Rows(0)("T1Key") Is DBNull.Value Then
                     ' The stored value must be integer text from 0 to 255: "65" gives 65,
                     ' while "300" overflows.
-                    _t1key = CByte(dt2.Rows(0)("T1Key").ToString)
+                    _t1key = CByte(dtProperties.Rows(0)("T1Key").ToString)
                 Else
                     _t1key = 0
                 End If
 
-                If Not dt2.Rows(0)("T2Key") Is DBNull.Value Then
-                    _t2key = CByte(dt2.Rows(0)("T2Key").ToString)
+                If Not dtProperties.Rows(0)("T2Key") Is DBNull.Value Then
+                    _t2key = CByte(dtProperties.Rows(0)("T2Key").ToString)
                 Else
                     _t2key = 0
                 End If
 
-                If Not dt2.Rows(0)("T3Key") Is DBNull.Value Then
-                    _t3key = CByte(dt2.Rows(0)("T3Key").ToString)
+                If Not dtProperties.Rows(0)("T3Key") Is DBNull.Value Then
+                    _t3key = CByte(dtProperties.Rows(0)("T3Key").ToString)
                 Else
                     _t3key = 0
                 End If
 
-                If Not dt2.Rows(0)("l1Key") Is DBNull.Value Then
-                    _l1key = CByte(dt2.Rows(0)("l1Key").ToString)
+                If Not dtProperties.Rows(0)("l1Key") Is DBNull.Value Then
+                    _l1key = CByte(dtProperties.Rows(0)("l1Key").ToString)
                 Else
                     _l1key = 0
                 End If
 
-                If Not dt2.Rows(0)("l2Key") Is DBNull.Value Then
-                    _l2key = CByte(dt2.Rows(0)("l2Key").ToString)
+                If Not dtProperties.Rows(0)("l2Key") Is DBNull.Value Then
+                    _l2key = CByte(dtProperties.Rows(0)("l2Key").ToString)
                 Else
                     _l2key = 0
                 End If
 
-                If Not dt2.Rows(0)("l3Key") Is DBNull.Value Then
-                    _l3key = CByte(dt2.Rows(0)("l3Key").ToString)
+                If Not dtProperties.Rows(0)("l3Key") Is DBNull.Value Then
+                    _l3key = CByte(dtProperties.Rows(0)("l3Key").ToString)
                 Else
                     _l3key = 0
                 End If
 
-                If Not dt2.Rows(0)("a1Key") Is DBNull.Value Then
-                    _a1key = CByte(dt2.Rows(0)("a1Key").ToString)
+                If Not dtProperties.Rows(0)("a1Key") Is DBNull.Value Then
+                    _a1key = CByte(dtProperties.Rows(0)("a1Key").ToString)
                 Else
                     _a1key = 0
                 End If
 
-                If Not dt2.Rows(0)("a2Key") Is DBNull.Value Then
-                    _a2key = CByte(dt2.Rows(0)("a2Key").ToString)
+                If Not dtProperties.Rows(0)("a2Key") Is DBNull.Value Then
+                    _a2key = CByte(dtProperties.Rows(0)("a2Key").ToString)
                 Else
                     _a2key = 0
                 End If
 
-                If Not dt2.Rows(0)("a3Key") Is DBNull.Value Then
-                    _a3key = CByte(dt2.Rows(0)("a3Key").ToString)
+                If Not dtProperties.Rows(0)("a3Key") Is DBNull.Value Then
+                    _a3key = CByte(dtProperties.Rows(0)("a3Key").ToString)
                 Else
                     _a3key = 0
                 End If
 
-                If Not dt2.Rows(0)("p1Key") Is DBNull.Value Then
-                    _p1key = CByte(dt2.Rows(0)("p1Key").ToString)
+                If Not dtProperties.Rows(0)("p1Key") Is DBNull.Value Then
+                    _p1key = CByte(dtProperties.Rows(0)("p1Key").ToString)
                 Else
                     _p1key = 0
                 End If
 
-                If Not dt2.Rows(0)("p2Key") Is DBNull.Value Then
-                    _p2key = CByte(dt2.Rows(0)("p2Key").ToString)
+                If Not dtProperties.Rows(0)("p2Key") Is DBNull.Value Then
+                    _p2key = CByte(dtProperties.Rows(0)("p2Key").ToString)
                 Else
                     _p2key = 0
                 End If
 
-                If Not dt2.Rows(0)("p3Key") Is DBNull.Value Then
-                    _p3key = CByte(dt2.Rows(0)("p3Key").ToString)
+                If Not dtProperties.Rows(0)("p3Key") Is DBNull.Value Then
+                    _p3key = CByte(dtProperties.Rows(0)("p3Key").ToString)
                 Else
                     _p3key = 0
                 End If

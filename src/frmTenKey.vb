@@ -10,7 +10,7 @@ Public Class frmTenKey
 
     End Sub
 
-    Public WriteOnly Property FeildToWrite() As String
+    Public WriteOnly Property FieldToWrite() As String
         Set(ByVal Value As String)
 
         End Set
