@@ -24,9 +24,9 @@ Public Class DownloadData
             Dim encUserid As String = Crypto.EncryptString128Bit(userID, "ENCRYPTION_KEY_PLACEHOLDER")
             Dim encPassword As String = Crypto.EncryptString128Bit(password, "ENCRYPTION_KEY_PLACEHOLDER")
 
-            Dim ds As DataSet
+            Dim ds_roads As DataSet
 
-            ds = client.GetRoadLog(adminID, encUserid, encPassword, groupFilter, distFilter, ffcFilter)
+            ds_roads = client.GetRoadLog(adminID, encUserid, encPassword, groupFilter, distFilter, ffcFilter)
 
             Dim ds_lastPSC As DataSet
             ds_lastPSC = client.GetLastPSC(adminID, encUserid, encPassword)
@@ -103,7 +103,7 @@ Public Class DownloadData
                 .Add("EMP")
             End With
 
-            For Each dr As DataRow In ds.Tables(0).Rows
+            For Each dr As DataRow In ds_roads.Tables(0).Rows
 
                 Dim drNew As DataRow = dt_roads.NewRow
                 drNew("RoadNumber") = dr("RoadNumber")

@@ -45,7 +45,7 @@ Public Class RoadsAndReferencePoints
     End Function
     Public Shared Function GetReferencePoints(ByVal RoadNumber As Integer) As DataTable
         Dim oleDbSelectCommand As New System.Data.OleDb.OleDbCommand
-        Dim Roads As New DataTable("Roads")
+        Dim RefPoints As New DataTable("Roads")
 
         ' The first half lists nodes this road shares with other roads, labelled with the other
         ' road's name but this road's milepost; its subqueries expect one row per node on this
@@ -68,13 +68,13 @@ Public Class RoadsAndReferencePoints
         Dim oleDbDataAdapter As New OleDb.OleDbDataAdapter(oleDbSelectCommand)
 
         Try
-            oleDbDataAdapter.Fill(Roads)
+            oleDbDataAdapter.Fill(RefPoints)
         Catch ex As Exception
             MessageBox.Show("Error getting reference points.")
-            Roads = Nothing
+            RefPoints = Nothing
         End Try
 
-        Return Roads
+        Return RefPoints
     End Function
     ''' <summary>
     ''' Returns one row for every road meeting at the given node, including its direction columns.

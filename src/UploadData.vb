@@ -20,13 +20,13 @@ Public Class UploadData
     ''' rethrown. Returns True once every outcome is written, False when a handler caught a failure.
     ''' </summary>
     Public Shared Function UploadSurfaceConditions(ByVal adminID As Integer, ByVal userID As String, ByVal password As String) As Boolean
-        Dim cpWebAddress As System.ServiceModel.EndpointAddress
-        Dim cp As VisRateServiceClient
+        Dim endpoint As System.ServiceModel.EndpointAddress
+        Dim client As VisRateServiceClient
 
-        cpWebAddress = New System.ServiceModel.EndpointAddress("http://www.apps.example/wcf_gismo/service.svc")
+        endpoint = New System.ServiceModel.EndpointAddress("http://www.apps.example/wcf_gismo/service.svc")
         ' The address and binding come from the client endpoint of this name in the application
         ' configuration.
-        cp = New VisRateServiceClient("BasicHttpBinding_IVisRateService")
+        client = New VisRateServiceClient("BasicHttpBinding_IVisRateService")
         Try
             ' A stored key is reused, so a rating resent after an interrupted upload gets the same
             ' ImportNumber as before.
@@ -44,10 +44,10 @@ Public Class UploadData
             Dim dt As New DataTable("ratings")
             ' The adapter opens and closes the connection itself, so no explicit Open is needed.
             oleDA.Fill(dt)
-            Dim lt As New DataTable
+            Dim laneTypes As New DataTable
             ' Reuses the same adapter and connection to load the lane code lookup.
             oleDA.SelectCommand.CommandText = "select * from laneType"
-            oleDA.Fill(lt)
+            oleDA.Fill(laneTypes)
             ' These are added as untyped columns and sent to the server alongside the selected
             ' ones.
             dt.Columns.Add("w1")
@@ -143,7 +143,7 @@ Public Class UploadData
                     End Select
                 End If
                 'look up lane type id by lane code
-                For Each laneRow As DataRow In lt.Rows
+                For Each laneRow As DataRow In laneTypes.Rows
                     ' Matches on the first two characters of the stored lane; a shorter or null lane
                     ' is compared whole. When nothing matches, the lane text is kept.
                     If laneRow("LaneCode") = Left(dr("lane").ToString, 2) Then
@@ -192,7 +192,7 @@ Public Class UploadData
                     End If
                 Next
                 ' An empty error array means the whole batch was accepted.
-                Dim procErr = cp.UploadSurfaceCondition(adminID, encUserID, encPassword, dtCopy)
+                Dim procErr = client.UploadSurfaceCondition(adminID, encUserID, encPassword, dtCopy)
                 If procErr.Length < 1 Then
                     For Each dr As DataRow In dtCopy.Rows
                         processedLog.Rows.Find(dr("RatingID"))("synchFinished") = True
@@ -261,7 +261,7 @@ NoError:
             MessageBox.Show("Error")
         Finally
             ' A channel faulted by a failed call cannot be closed, only aborted.
-            If cp.State = CommunicationState.Faulted Then cp.Abort() Else cp.Close()
+            If client.State = CommunicationState.Faulted Then client.Abort() Else client.Close()
         End Try
     End Function
     ''' <summary>

@@ -263,7 +263,7 @@ Public Class frmDownload
         ' ItemCheck fires before the state changes, so e.NewValue is the state being applied and 0
         ' is Unchecked. The handler is removed first so that its own SetItemChecked calls do not
         ' re-enter it. Checking "All" clears every other row; any other change clears "All".
-        If e.Index = 0 AndAlso Not e.NewValue = 0 Then
+        If e.Index = 0 AndAlso Not e.NewValue = CheckState.Unchecked Then
             'set all other checkboxes to unchecked
             For i As Integer = 1 To lstRatingGroup.Items.Count - 1
                 lstRatingGroup.SetItemChecked(i, False)
@@ -278,7 +278,7 @@ Public Class frmDownload
         RemoveHandler lstMaintDist.ItemCheck, AddressOf lstMaintDist_ItemCheck
         ' Same rule as the rating group list: checking "All" clears the rest, any other change
         ' clears "All", with the handler detached while it does so.
-        If e.Index = 0 AndAlso Not e.NewValue = 0 Then
+        If e.Index = 0 AndAlso Not e.NewValue = CheckState.Unchecked Then
             'set all other checkboxes to unchecked
             For i As Integer = 1 To lstMaintDist.Items.Count - 1
                 lstMaintDist.SetItemChecked(i, False)
@@ -292,7 +292,7 @@ Public Class frmDownload
     Private Sub lstFFC_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
         RemoveHandler lstFFC.ItemCheck, AddressOf lstFFC_ItemCheck
         ' Same rule as the other lists. Row 0 here is the "All" row with FunctionClassTypeID -1.
-        If e.Index = 0 AndAlso Not e.NewValue = 0 Then
+        If e.Index = 0 AndAlso Not e.NewValue = CheckState.Unchecked Then
             'set all other checkboxes to unchecked
             For i As Integer = 1 To lstFFC.Items.Count - 1
                 lstFFC.SetItemChecked(i, False)
