@@ -130,12 +130,12 @@ Public Class cndFlexible
     ''' Any failure in the query, the row expansion or the report run shows a single error box and
     ''' leaves the viewer empty.
     ''' </summary>
-    Private Sub frmDG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub cndFlexible_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Cmd As OleDbCommand
         Dim Cn As OleDbConnection
         Dim da As OleDbDataAdapter
         Dim dt As DataTable
-        Dim dt2 As DataTable
+        Dim dtFinal As DataTable
         Dim col As DataColumn
 
         Try
@@ -149,44 +149,44 @@ Public Class cndFlexible
             dt = New DataTable
             da.Fill(dt)
 
-            dt2 = New DataTable
+            dtFinal = New DataTable
             col = New DataColumn("RatingID", Type.GetType("System.Int32"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("RoadNumber", Type.GetType("System.Int32"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("RoadName", Type.GetType("System.String"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("BMP", Type.GetType("System.Decimal"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("EMP", Type.GetType("System.Decimal"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("DateRated", Type.GetType("System.DateTime"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("Lane", Type.GetType("System.String"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("PSC", Type.GetType("System.Int32"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("DistressType", Type.GetType("System.String"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             ' Low, Med and High are strings so that one layout can hold both raw percentages and
             ' rounded quantities.
             col = New DataColumn("Low", Type.GetType("System.String"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("Med", Type.GetType("System.String"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("High", Type.GetType("System.String"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("Rater", Type.GetType("System.String"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
             col = New DataColumn("Comments", Type.GetType("System.String"))
-            dt2.Columns.Add(col)
+            dtFinal.Columns.Add(col)
 
             For Each sel As DataRow In dt.Rows
                 Dim iLoop As Integer
                 ' Each source rating becomes twelve consecutive rows that share the same header
                 ' fields. The case order sets the order of the distress types within each rating.
                 For iLoop = 0 To 11
-                    Dim r As DataRow = dt2.NewRow
+                    Dim r As DataRow = dtFinal.NewRow
                     r("RatingID") = sel("ratingid")
                     r("RoadNumber") = sel("roadnumber")
                     r("RoadName") = sel("roadname")
@@ -261,7 +261,7 @@ Public Class cndFlexible
                             r("Med") = sel("ec2")
                             r("High") = sel("ec3")
                     End Select
-                    dt2.Rows.Add(r)
+                    dtFinal.Rows.Add(r)
                 Next
             Next
 
@@ -286,7 +286,7 @@ Public Class cndFlexible
             ' will not match the values.
             report.IsPercentSummary = _isPercent
             report.IsRigidReport = False
-            report.DataSource = dt2
+            report.DataSource = dtFinal
             Viewer1.Document = report.Document
             report.Run(True)
 
@@ -295,7 +295,7 @@ Public Class cndFlexible
         Finally
             Cmd = Nothing
             Cn = Nothing
-            dt = Nothing : dt2 = Nothing
+            dt = Nothing : dtFinal = Nothing
         End Try
     End Sub
 

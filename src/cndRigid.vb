@@ -35,18 +35,18 @@ Public Class cndRigid
         End If
 
     End Function
-    Private Sub frmDG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub cndRigid_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cmd As OleDbCommand
-        Dim c As OleDbConnection
-        Dim ds As DataTable
+        Dim cn As OleDbConnection
+        Dim dt As DataTable
         Dim dtFinal As DataTable
         Try
             ' The database is read from the per-user application data folder. A missing file or a
             ' wrong path fails in Fill and ends in the error message.
-            c = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\VisRate\VisRate_GISMo.mdb;Persist Security Info=False")
+            cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\VisRate\VisRate_GISMo.mdb;Persist Security Info=False")
 
             cmd = New OleDbCommand
-            cmd.Connection = c
+            cmd.Connection = cn
 
             cmd.CommandText = SelectString(_isPercent)
 
@@ -54,8 +54,8 @@ Public Class cndRigid
 
             Dim da As OleDbDataAdapter = New OleDbDataAdapter(cmd)
 
-            ds = New DataTable
-            da.Fill(ds)
+            dt = New DataTable
+            da.Fill(dt)
             dtFinal = New DataTable
             Dim column As DataColumn = New DataColumn("RatingID", Type.GetType("System.Int32"))
             dtFinal.Columns.Add(column)
@@ -85,7 +85,7 @@ Public Class cndRigid
             dtFinal.Columns.Add(column)
             column = New DataColumn("Comments", Type.GetType("System.String"))
             dtFinal.Columns.Add(column)
-            For Each row As DataRow In ds.Rows
+            For Each row As DataRow In dt.Rows
                 ' Each rating becomes eight rows, one per distress type, in this fixed order. The
                 ' pairing of names to columns is set here, so Patching reads cp and Ravelling
                 ' reads rrv.
@@ -176,8 +176,8 @@ Public Class cndRigid
             MessageBox.Show("Error creating report." & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             cmd = Nothing
-            c = Nothing
-            ds = Nothing
+            cn = Nothing
+            dt = Nothing
             dtFinal = Nothing
         End Try
        

@@ -96,7 +96,7 @@ Public Class frmDG
 
     Private Sub ExportDocument() 'button handler
         ' This exports the same report instance that was run and shown in the viewer.
-        Dim f As New VisRate.NET.ExportForm(GrapeCity.ActiveReports.Design.DesignerReportType.Section, rpt, CType(Viewer1, GrapeCity.ActiveReports.Viewer.Win.Viewer))
+        Dim f As New VisRate.NET.ExportForm(GrapeCity.ActiveReports.Design.DesignerReportType.Section, rpt, Viewer1)
         f.ShowDialog(Me)
     End Sub
 

@@ -59,15 +59,15 @@ Public Class frmDelete
         If Not tip Is Nothing Then tip.RemoveAll()
 
         ' Run appropriate SQL command to delete Rating information.
-        Dim update As New System.Data.OleDb.OleDbCommand
-        update.Connection = _props.Connect()
+        Dim deleteCommand As New System.Data.OleDb.OleDbCommand
+        deleteCommand.Connection = _props.Connect()
         ' Leaving the result at None keeps the dialog open, for example when no road is
         ' selected. It is set on the form once, at the end: Mono closes a modal form as soon as
         ' its DialogResult is set.
         Dim result As DialogResult = Windows.Forms.DialogResult.None
         If radAll.Checked = True Then
             ' Delete all rated road segments.
-            update.CommandText = "delete from surfacecondition"
+            deleteCommand.CommandText = "delete from surfacecondition"
             result = Windows.Forms.DialogResult.OK
         ElseIf radRoad.Checked Then
             ' Delete rated road segments for specified road.
@@ -75,9 +75,9 @@ Public Class frmDelete
                 SetControlValid(cboRoadNumber, True)
                 ' OleDb binds "?" placeholders by position, so the parameter name is ignored and
                 ' the order of Add calls must match.
-                update.CommandText = "delete from surfacecondition where roadnumber = ?"
+                deleteCommand.CommandText = "delete from surfacecondition where roadnumber = ?"
                 ' The list items are zero-padded in Load, so Val turns "00042" back into 42.
-                update.Parameters.AddWithValue("@roadnumber", Val(cboRoadNumber.Text))
+                deleteCommand.Parameters.AddWithValue("@roadnumber", Val(cboRoadNumber.Text))
                 result = Windows.Forms.DialogResult.OK
             Else
                 SetControlValid(cboRoadNumber, False, "Select Road Number before continuing.")
@@ -113,10 +113,10 @@ Public Class frmDelete
                 Try
 
                     ' Write changes to database.
-                    update.Connection.Open()
+                    deleteCommand.Connection.Open()
                     ' The ratings are deleted before the upload key is cleared, so a failure
                     ' clearing the key comes after the rows are already gone.
-                    update.ExecuteNonQuery()
+                    deleteCommand.ExecuteNonQuery()
 
                     ' If we just deleted ratings with a pending upload, clear the UploadKey property.
                     If UploadData.GetUploadKey() IsNot Nothing Then
@@ -142,7 +142,7 @@ Public Class frmDelete
                 Catch ex As Exception
                     MessageBox.Show("Error deleting ratings:" & vbNewLine & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Finally
-                    update.Connection.Close()
+                    deleteCommand.Connection.Close()
                 End Try
             End If
         End If

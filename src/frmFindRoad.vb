@@ -20,13 +20,13 @@ Public Class frmFindRoad
     ''' </summary>
     Public ReadOnly Property RoadNumber() As Integer
         Get
-            Dim i As Integer = -1
+            Dim numberValue As Integer = -1
             If (lstRoads.SelectedItem IsNot Nothing) AndAlso (CType(lstRoads.SelectedItem, DataRowView))("RoadNumber") IsNot DBNull.Value Then
-                i = CType(CType(lstRoads.SelectedItem, DataRowView)("RoadNumber"), Integer)
+                numberValue = CType(CType(lstRoads.SelectedItem, DataRowView)("RoadNumber"), Integer)
             Else
-                i = -1
+                numberValue = -1
             End If
-            Return i
+            Return numberValue
         End Get
     End Property
 
@@ -35,13 +35,13 @@ Public Class frmFindRoad
     ''' </summary>
     Public ReadOnly Property RoadName() As String
         Get
-            Dim s As String = ""
+            Dim nameValue As String = ""
             If (lstRoads.SelectedItem IsNot Nothing) AndAlso (CType(lstRoads.SelectedItem, DataRowView))("RoadName") IsNot DBNull.Value Then
-                s = CType(lstRoads.SelectedItem, DataRowView)("RoadName").ToString()
+                nameValue = CType(lstRoads.SelectedItem, DataRowView)("RoadName").ToString()
             Else
-                s = ""
+                nameValue = ""
             End If
-            Return s
+            Return nameValue
         End Get
     End Property
 
@@ -79,7 +79,7 @@ Public Class frmFindRoad
 
 #Region " Form "
 
-    Private Sub frmLookupRoad_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmFindRoad_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Choosing OK with no selection asks for confirmation. Confirming turns the result into
         ' Cancel, so the caller never gets OK without a road. Declining keeps the dialog open.
         If (Me.DialogResult = Windows.Forms.DialogResult.OK) AndAlso (lstRoads.SelectedIndex <= -1) Then
@@ -92,10 +92,10 @@ Public Class frmFindRoad
         End If
     End Sub
 
-    Private Sub frmLookupRoad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim cmd As OleDbDataAdapter = New OleDbDataAdapter(ALL_ROADS, (New clsApplicationProperties()).Connect())
+    Private Sub frmFindRoad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim roadsAdapter As OleDbDataAdapter = New OleDbDataAdapter(ALL_ROADS, (New clsApplicationProperties()).Connect())
         Dim dt As DataTable = New DataTable()
-        cmd.Fill(dt)
+        roadsAdapter.Fill(dt)
         roads = New DataView(dt)
         For Each roadRow As DataRowView In roads
             ' The number is zero-padded to five digits so that the text sort orders roads

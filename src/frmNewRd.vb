@@ -36,12 +36,12 @@ Public Class frmNewRd
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        Dim hasData As Boolean = False
+        Dim invalid As Boolean = False
         ' Reversed mileposts count down, so the validation direction follows chkReverse. Both
         ' validators return True when at least one entry failed, so False here means every entry
         ' passed.
-        If chkReverse.Checked = True Then hasData = Descending() Else hasData = Ascending()
-        If hasData = False Then
+        If chkReverse.Checked = True Then invalid = Descending() Else invalid = Ascending()
+        If invalid = False Then
             If chkDMI.Checked Then
                 ' The road details are built only if the DMI setup dialog returns OK. Otherwise
                 ' DialogResult stays unset and this dialog remains open.
@@ -87,24 +87,24 @@ Public Class frmNewRd
                                        props.T1key, props.T2key, props.T3key, props.L1key, props.L2key, props.L3key, props.A1key, props.A2key, props.A3key, props.P1key, props.P2key, props.P3key)
     End Sub
     Private Function Descending() As Boolean
-        Dim hasData As Boolean = False
+        Dim invalid As Boolean = False
         ' This clears the tooltips from the previous OK attempt before revalidating.
         If Not tip Is Nothing Then tip.RemoveAll()
         ' Five digits pass this check, e.g. "00123", which is the form btnFind writes.
         If Not txtRoadNumber.Text Like "#####" Then
-            hasData = True
+            invalid = True
             SetControlValid(txtRoadNumber, False, "Road number must be a five digit integer.")
         Else
             SetControlValid(txtRoadNumber, True)
         End If
         If Not (IsNumeric(txtRdBMP.Text) AndAlso CDec(txtRdBMP.Text) >= 0) Then
-            hasData = True
+            invalid = True
             SetControlValid(txtRdBMP, False, "Road BMP must be a non negative decimal number.")
         Else
             SetControlValid(txtRdBMP, True)
         End If
         If Not (IsNumeric(txtRdEMP.Text) AndAlso CDec(txtRdEMP.Text) >= 0) Then
-            hasData = True
+            invalid = True
             SetControlValid(txtRdEMP, False, "Road EMP must be a non negative decimal number.")
         Else
             SetControlValid(txtRdEMP, True)
@@ -114,7 +114,7 @@ Public Class frmNewRd
         If txtRdEMP.BackColor.Name = SystemColors.Window.Name And _
            txtRdBMP.BackColor.Name = SystemColors.Window.Name AndAlso _
            CDec(txtRdBMP.Text) <= CDec(txtRdEMP.Text) Then
-            hasData = True
+            invalid = True
             SetControlValid(txtRdBMP, False, "Road BMP must be greater than road EMP when mileposts are reversed.")
             SetControlValid(txtRdEMP, False, "Road EMP must be less than road BMP when mileposts are reversed.")
         End If
@@ -124,13 +124,13 @@ Public Class frmNewRd
             CDec(txtSegBMP.Text) >= 0 AndAlso _
             CDec(txtSegBMP.Text) <= CDec(txtRdBMP.Text) AndAlso _
             CDec(txtSegBMP.Text) > CDec(txtRdEMP.Text)) Then
-            hasData = True
+            invalid = True
             SetControlValid(txtSegBMP, False, "Segment BMP must be a non negative decimal number" & vbCrLf & " less than or equal to the roads BMP.")
         Else
             SetControlValid(txtSegBMP, True)
         End If
         If Not IsNumeric(cboLen.Text) Then
-            hasData = True
+            invalid = True
             SetControlValid(cboLen, False, "Length must be a numeric decimal value.")
         Else
             SetControlValid(cboLen, True)
@@ -145,45 +145,45 @@ Public Class frmNewRd
                     ' segment BMP 5.000 less length 0.100 gives 4.900, which is below an EMP of
                     ' 4.950, so it is rejected.
                     If CDec(txtSegBMP.Text) - CDec(cboLen.Text) < CDec(txtRdEMP.Text) Then
-                        hasData = True
+                        invalid = True
                         SetControlValid(cboLen, False, "Length must be a numeric decimal value less than or equal to the length of the segment being rated.")
                     End If
                 End If
             End If
         End If
         If cboLane.SelectedIndex = -1 Then
-            hasData = True
+            invalid = True
             SetControlValid(cboLane, False, "A lane code must be selected from the list box.")
         Else
             SetControlValid(cboLane, True)
         End If
         ' A serial port is required only when the DMI is in use.
         If chkDMI.Checked = True AndAlso cboSerial.Text = "" Then
-            hasData = True
+            invalid = True
             SetControlValid(cboSerial, False, "A serial port must be identified if using a DMI.")
         Else
             SetControlValid(cboSerial, True)
         End If
-        Return hasData
+        Return invalid
     End Function
     Private Function Ascending() As Boolean
-        Dim hasData As Boolean = False
+        Dim invalid As Boolean = False
         ' This clears the tooltips from the previous OK attempt before revalidating.
         If Not tip Is Nothing Then tip.RemoveAll()
         If Not txtRoadNumber.Text Like "#####" Then
-            hasData = True
+            invalid = True
             SetControlValid(txtRoadNumber, False, "Road number must be a five digit integer.")
         Else
             SetControlValid(txtRoadNumber, True)
         End If
         If Not (IsNumeric(txtRdBMP.Text) AndAlso CDec(txtRdBMP.Text) >= 0) Then
-            hasData = True
+            invalid = True
             SetControlValid(txtRdBMP, False, "Road BMP must be a non negative decimal number.")
         Else
             SetControlValid(txtRdBMP, True)
         End If
         If Not (IsNumeric(txtRdEMP.Text) AndAlso CDec(txtRdEMP.Text) >= 0) Then
-            hasData = True
+            invalid = True
             SetControlValid(txtRdEMP, False, "Road EMP must be a non negative decimal number.")
         Else
             SetControlValid(txtRdEMP, True)
@@ -191,7 +191,7 @@ Public Class frmNewRd
         If txtRdEMP.BackColor.Name = SystemColors.Window.Name Then
             If txtRdBMP.BackColor.Name = SystemColors.Window.Name Then
                 If CDec(txtRdBMP.Text) >= CDec(txtRdEMP.Text) Then
-                    hasData = True
+                    invalid = True
                     SetControlValid(txtRdBMP, False, "Road BMP must be less than road EMP when mileposts are not reversed.")
                     SetControlValid(txtRdEMP, False, "Road EMP must be greater than road BMP when mileposts are not reversed.")
                 End If
@@ -203,13 +203,13 @@ Public Class frmNewRd
                 CDec(txtSegBMP.Text) >= 0 AndAlso _
                 CDec(txtSegBMP.Text) >= CDec(txtRdBMP.Text) AndAlso _
                 CDec(txtSegBMP.Text) < CDec(txtRdEMP.Text)) Then
-            hasData = True
+            invalid = True
             SetControlValid(txtSegBMP, False, "Segment BMP must be a non negative decimal number" & vbCrLf & "greater than or equal to the roads BMP.")
         Else
             SetControlValid(txtSegBMP, True)
         End If
         If Not IsNumeric(cboLen.Text) Then
-            hasData = True
+            invalid = True
             SetControlValid(cboLen, False, "Length must be a numeric decimal value.")
         Else
             SetControlValid(cboLen, True)
@@ -222,23 +222,23 @@ Public Class frmNewRd
             ' The first segment must end on or before the road's EMP. For example, 2.000 plus
             ' 0.100 gives 2.100, which fails against an EMP of 2.050.
             If CDec(txtSegBMP.Text) + CDec(cboLen.Text) > CDec(txtRdEMP.Text) Then
-                hasData = True
+                invalid = True
                 SetControlValid(cboLen, False, "Length must be a numeric decimal value less than or equal to the length of the segment being rated.")
             End If
         End If
         If cboLane.SelectedIndex = -1 Then
-            hasData = True
+            invalid = True
             SetControlValid(cboLane, False, "A lane code must be selected from the list box.")
         Else
             SetControlValid(cboLane, True)
         End If
         If chkDMI.Checked = True AndAlso cboSerial.Text = "" Then
-            hasData = True
+            invalid = True
             SetControlValid(cboSerial, False, "A serial port must be identified if using a DMI.")
         Else
             SetControlValid(cboSerial, True)
         End If
-        Return hasData
+        Return invalid
     End Function
     ''' <summary>
     ''' A valid control is reset to the Window colour and given an empty tooltip. An invalid one
@@ -304,8 +304,8 @@ Public Class frmNewRd
             cboSerial.Text = props.SerialPort
             ' This is set only when every load step above completed. An exception leaves it False.
             blnloaded = True
-        Catch io As OleDbException
-            MessageBox.Show(io.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch ex As OleDbException
+            MessageBox.Show(ex.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

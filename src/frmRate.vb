@@ -169,10 +169,10 @@ Public Class frmRate
     End Sub
 
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
-        Dim i As frmSetSeg
+        Dim setSeg As frmSetSeg
         If btnSet.Text = SETandSAVE Then
-            i = New frmSetSeg(Me, True)
-            If i.ShowDialog <> DialogResult.Cancel Then
+            setSeg = New frmSetSeg(Me, True)
+            If setSeg.ShowDialog <> DialogResult.Cancel Then
                 lblPSC.Text = "100"
                 txtComment.Text = ""
 
@@ -191,7 +191,7 @@ Public Class frmRate
             End If
             ' A dialog is not disposed when it closes; left to the finalizer, Mono lays out its
             ' owner, which may be gone by then.
-            i.Dispose()
+            setSeg.Dispose()
         ElseIf btnSet.Text = SAVEandQUIT Then
             WriteToDB()
             lblPSC.Text = "100"
@@ -204,16 +204,16 @@ Public Class frmRate
                 MessageBox.Show("Ratings for road number " + Format(_roadInfo.RoadNumber, "00000") + " complete.", "Ratings Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
             Else
-                Dim a As New frmClosing(RoadInfo)
-                Dim d As DialogResult = a.ShowDialog
-                If d = Windows.Forms.DialogResult.Yes Then
-                    ReverseRoad(a.Lanes)
-                ElseIf d = DialogResult.No Then
+                Dim closingForm As New frmClosing(RoadInfo)
+                Dim result As DialogResult = closingForm.ShowDialog
+                If result = Windows.Forms.DialogResult.Yes Then
+                    ReverseRoad(closingForm.Lanes)
+                ElseIf result = DialogResult.No Then
                     Me.Close()
                 End If
 
                 Me.ResetStorage()
-                a.Dispose()
+                closingForm.Dispose()
             End If
         Else
             MessageBox.Show("Error")
@@ -262,15 +262,15 @@ Public Class frmRate
             MessageBox.Show("Ratings for road number " + Format(_roadInfo.RoadNumber, "00000") + " complete.", "Ratings Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Close()
         Else
-            Dim a As New frmClosing(RoadInfo)
-            Dim Result As DialogResult = a.ShowDialog
+            Dim closingForm As New frmClosing(RoadInfo)
+            Dim Result As DialogResult = closingForm.ShowDialog
             If Result = Windows.Forms.DialogResult.Yes Then
-                ReverseRoad(a.Lanes)
+                ReverseRoad(closingForm.Lanes)
                 ResetStorage()
             ElseIf Result = DialogResult.No Then
                 Me.Close()
             End If
-            a = Nothing
+            closingForm = Nothing
         End If
     End Sub
 
@@ -399,10 +399,10 @@ Public Class frmRate
         Dim tbl As New DataTable
 
         Try
-            Dim tp As New OleDb.OleDbDataAdapter("select psc,frommilepost,tomilepost,ratingdate,lane from lastpsc where roadnumber=?", props.Connect)
+            Dim adapter As New OleDb.OleDbDataAdapter("select psc,frommilepost,tomilepost,ratingdate,lane from lastpsc where roadnumber=?", props.Connect)
             ' OleDb binds ? parameters by position, so the parameter name plays no part.
-            tp.SelectCommand.Parameters.AddWithValue("?", _roadInfo.RoadNumber)
-            tp.Fill(tbl)
+            adapter.SelectCommand.Parameters.AddWithValue("?", _roadInfo.RoadNumber)
+            adapter.Fill(tbl)
 
             ' Rows just filled are all Unchanged, so this state filter shows every row, sorted by
             ' ratingdate.
@@ -629,18 +629,18 @@ Public Class frmRate
                         ' IsNumeric before use.
                         If tokens.Length = 4 Then
                             Try
-                                tokens(0) = DMI_Commands.ConvertPulsesToSpeed(RoadInfo.CalibrationRatio, CStr(tokens(0)), DMI_Commands.Speeds.MPH)
+                                tokens(0) = DMI_Commands.ConvertPulsesToSpeed(RoadInfo.CalibrationRatio, tokens(0), DMI_Commands.Speeds.MPH)
                             Catch ex As Exception
                                 'When it fails, it is usually because there is no character at that location so just leave a space there so that it looks like there was no data.
                                 MessageBox.Show("Speed parsing error:  " + ex.Message)
                             End Try
                             Try
-                                tokens(1) = DMI_Commands.ConvertPulsesToDistance(RoadInfo.CalibrationRatio, CStr(tokens(1)), DMI_Commands.Units.Miles)
+                                tokens(1) = DMI_Commands.ConvertPulsesToDistance(RoadInfo.CalibrationRatio, tokens(1), DMI_Commands.Units.Miles)
                             Catch ex As Exception
                                 MessageBox.Show("distance parsing error:  " + ex.Message)
                             End Try
                             Try
-                                tokens(2) = DMI_Commands.ConvertPulsesToDistance(RoadInfo.CalibrationRatio, CStr(tokens(2)), DMI_Commands.Units.Miles)
+                                tokens(2) = DMI_Commands.ConvertPulsesToDistance(RoadInfo.CalibrationRatio, tokens(2), DMI_Commands.Units.Miles)
                             Catch ex As Exception
                                 MessageBox.Show("range parsing error:  " + ex.Message)
                             End Try

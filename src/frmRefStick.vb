@@ -21,10 +21,10 @@ Public Class frmRefStick
     End Sub
 
     Private Sub drawMap()
-        Dim iv, iv2, rcap As String
+        Dim aheadDirection, backDirection, rcap As String
         Dim row As DataRow
 
-        iv = "" : iv2 = "" : rcap = ""
+        aheadDirection = "" : backDirection = "" : rcap = ""
         ' This must run before any Caption getter is read. The getters call ToString on the stored
         ' text, which throws while it is still Nothing.
         visRefPoint.clearCompass()
@@ -40,9 +40,9 @@ Public Class frmRefStick
                         ' The road number is padded to five digits, so 42 with name "Main" becomes
                         ' "00042 - Main".
                         rcap = String.Format("{0} - {1}", Format(row("RoadNumber"), "00000"), row("RoadName"))
-                        iv = row("DirectionAhead").ToString
-                        iv2 = row("DirectionBack").ToString
-                        Select Case iv
+                        aheadDirection = row("DirectionAhead").ToString
+                        backDirection = row("DirectionBack").ToString
+                        Select Case aheadDirection
                             Case "N"
                                 ' The first road to claim a direction keeps it. Later roads with
                                 ' the same ahead or back direction are not shown.
@@ -65,7 +65,7 @@ Public Class frmRefStick
 
                         ' A road is placed under both of its directions, so one road can fill two
                         ' points of the compass. Codes other than the eight listed are ignored.
-                        Select Case iv2
+                        Select Case backDirection
                             Case "N"
                                 If visRefPoint.CaptionNorth = "" Then visRefPoint.CaptionNorth = rcap
                             Case "NE"

@@ -38,8 +38,8 @@ Public Class frmSetSeg
             Text = ("Set Next Segment for Road:" & myparent.lblNum.Text)
             ' The DMI choice is offered only when the road uses the DMI.
             grpDMI.Enabled = myparent.RoadInfo.UseDMI
-        Catch x As OleDb.OleDbException
-            MessageBox.Show(x.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch ex As OleDb.OleDbException
+            MessageBox.Show(ex.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -228,11 +228,11 @@ Public Class frmSetSeg
                                      CType(txtSegBMP.Text, Decimal), CType(txtLen.Text, Decimal), CType(cboLane.SelectedItem, String), CType(myparent, frmRigid).RoadInfo.Rater, props, CType(myparent, frmRigid).RoadInfo.IsReversed, False, myparent.RoadInfo.UseDMI, myparent.RoadInfo.SerialPort, myparent.RoadInfo.CalibrationRatio)
                             ' Taken before the parent closes so the new form can go into the same
                             ' tab control.
-                            Dim x As frmMain = CType(myparent.ParentForm, frmMain)
+                            Dim mainForm As frmMain = CType(myparent.ParentForm, frmMain)
                             ' Closed once this dialog is gone: Mono ignores Close on a form that a
                             ' modal dialog has disabled.
                             myparent.BeginInvoke(New MethodInvoker(AddressOf myparent.Close))
-                            x.AddRatingTab(New frmFlex(ri))
+                            mainForm.AddRatingTab(New frmFlex(ri))
                             Me.DialogResult = System.Windows.Forms.DialogResult.OK
                             Close()
                         End If
@@ -244,9 +244,9 @@ Public Class frmSetSeg
                             Dim ri As New clsRoadInfo(CType(myparent, frmFlex).RoadInfo.RoadNumber, CType(myparent, frmFlex).RoadInfo.RoadName, _
                                      CType(myparent, frmFlex).RoadInfo.RoadBMP, CType(myparent, frmFlex).RoadInfo.RoadEMP, _
                                      CType(txtSegBMP.Text, Decimal), CType(txtLen.Text, Decimal), CType(cboLane.SelectedItem, String), CType(myparent, frmFlex).RoadInfo.Rater, props, CType(myparent, frmFlex).RoadInfo.IsReversed, True, myparent.RoadInfo.UseDMI, myparent.RoadInfo.SerialPort, myparent.RoadInfo.CalibrationRatio)
-                            Dim x As frmMain = CType(myparent.ParentForm, frmMain)
+                            Dim mainForm As frmMain = CType(myparent.ParentForm, frmMain)
                             myparent.BeginInvoke(New MethodInvoker(AddressOf myparent.Close))
-                            x.AddRatingTab(New frmRigid(ri))
+                            mainForm.AddRatingTab(New frmRigid(ri))
                             Me.DialogResult = System.Windows.Forms.DialogResult.OK
                             Close()
                         End If
